@@ -20,7 +20,7 @@ Partial Public Class FRMRMRICM
 
             Call oCleRicm.PassaDitta(DittaCorrente)
 
-            Call SOLNONEXDisableEnterComeTab()
+            Call NTSDisableEnterComeTab()
             ' Dati Dettaglio impostati da impostazioni utente
             ' Chiedi data scadenza su ricezione merce (EXT)
             bScad = oMenu.GetSettingBus("BSRMRICM", "OPZIONI", ".", "ChiediDataScadenza", "0", "", "0")
@@ -226,7 +226,7 @@ Partial Public Class FRMRMRICM
                 ' Only single-character key names (letters) are re-sent as text. The key is then
                 ' passed to the field's handler with the form as sender.
                 If e.KeyCode.ToString.Length = 1 Then
-                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString)
+                    NTSSendKeys.SendWait(0, e.KeyCode.ToString)
                     edForn_KeyDown(Me, e)
                 End If
             End If
@@ -234,10 +234,10 @@ Partial Public Class FRMRMRICM
             If pnUdc.Visible And (edBarcodeUdc.Focused = False) Then
                 edBarcodeUdc.Focus()
                 If e.KeyCode.ToString.Length = 1 Then
-                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString)
+                    NTSSendKeys.SendWait(0, e.KeyCode.ToString)
                     edBarcodeUdc_KeyDown(Me, e)
                 ElseIf e.KeyCode.ToString.Length = 2 AndAlso e.KeyCode.ToString.StartsWith("D") Then
-                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString.Substring(1))
+                    NTSSendKeys.SendWait(0, e.KeyCode.ToString.Substring(1))
                     edBarcodeUdc_KeyDown(Me, e)
                 End If
             End If
@@ -255,7 +255,7 @@ Partial Public Class FRMRMRICM
                                 ' Here only single-letter keys are typed into the field; any other
                                 ' key goes to the field's handler.
                                 If e.KeyCode.ToString.Length = 1 Then
-                                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString)
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString)
                                 Else
                                     edLotto_KeyDown(Me, e)
                                 End If
@@ -264,7 +264,7 @@ Partial Public Class FRMRMRICM
                             If edMatri.Focused = False Then
                                 edMatri.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
-                                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString)
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString)
                                 Else
                                     edMatri_KeyDown(Me, e)
                                 End If
@@ -273,7 +273,7 @@ Partial Public Class FRMRMRICM
                             If edScad.Focused = False Then
                                 edScad.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
-                                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString)
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString)
                                 Else
                                     edScad_KeyDown(Me, e)
                                 End If
@@ -282,7 +282,7 @@ Partial Public Class FRMRMRICM
                             If edUbic.Focused = False Then
                                 edUbic.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
-                                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString)
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString)
                                 Else
                                     edUbic_KeyDown(Me, e)
                                 End If
@@ -291,7 +291,7 @@ Partial Public Class FRMRMRICM
                             If edQta.Focused = False Then
                                 edQta.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
-                                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString)
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString)
                                 Else
                                     edQta_KeyDown(Me, e)
                                 End If
@@ -302,7 +302,7 @@ Partial Public Class FRMRMRICM
                             If edUdCGen.Focused = False Then
                                 edUdCGen.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
-                                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString)
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString)
                                 Else
                                     edUdCGen_KeyDown(Me, e)
                                 End If
@@ -313,7 +313,7 @@ Partial Public Class FRMRMRICM
                             If edBarcode.Focused = False Then
                                 edBarcode.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
-                                    SOLNONEXSendKeys.SendWait(0, e.KeyCode.ToString)
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString)
                                 Else
                                     edBarcode_KeyDown(Me, e)
                                 End If
@@ -487,11 +487,11 @@ Partial Public Class FRMRMRICM
                 oApp.MsgBoxErr(oApp.Tr(Me, 128799570096178593, "Prima selezionare un documento"))
                 Exit Sub
             End If
-            If grvDocu.SOLNONEXGetCurrentDataRow Is Nothing Then
+            If grvDocu.NTSGetCurrentDataRow Is Nothing Then
                 Exit Sub
             End If
 
-            dtrEstremi = grvDocu.SOLNONEXGetCurrentDataRow
+            dtrEstremi = grvDocu.NTSGetCurrentDataRow
 
             ' Documents are reloaded, so a document taken by another operator since the list was
             ' shown is no longer offered.
