@@ -167,6 +167,7 @@ Public Class CLERMRICM
 
   Public Overridable Function SalvaRicm(ByVal ds As DataSet) As Boolean
     Dim lstSpezza As New List(Of DataRow)
+    Dim lstSalvate As New List(Of DataRow)
     Dim dRiscr As Decimal
     Dim lRigaNuova As Integer
     Dim dttRiga As DataTable
@@ -192,19 +193,24 @@ Public Class CLERMRICM
           End If
           If bSpezzaDopoRiscontro And dRiscr > 0 And dRiscr < NTSCDec(dtr("mp_quant")) Then lstSpezza.Add(dtr)
           ColoraRiga(dtr)
+          lstSalvate.Add(dtr)
         End If
       Next
       CommitTrans()
+      'riga per riga: la griglia resta sulla riga e sulla cella in modifica
+      For Each dtr As DataRow In lstSalvate
+        dtr.AcceptChanges()
+      Next
 
       'spezza dopo riscontro: il non riscontrato passa su una nuova riga ancora da ricevere
       For Each dtr As DataRow In lstSpezza
         If Not SpezzaRiga(NTSCInt(dtr("mp_idpick")), NTSCInt(dtr("mp_riga")), NTSCDec(dtr("mp_quant")) - NTSCDec(dtr("mp_quantriscr")), lRigaNuova) Then Return False
         dttRiga = LeggiMovpic(NTSCInt(dtr("mp_idpick")), "T", NTSCInt(dtr("mp_riga")))
         dtr.ItemArray = dttRiga.Rows(0).ItemArray
+        dtr.AcceptChanges()
         dttRiga = LeggiMovpic(NTSCInt(dtr("mp_idpick")), "T", lRigaNuova)
         ds.Tables("MOVPIC").ImportRow(dttRiga.Rows(0))
       Next
-      ds.Tables("MOVPIC").AcceptChanges()
       Return True
     Catch ex As Exception
       RollbackTrans()
@@ -346,7 +352,7 @@ Public Class CLERMRICM
       dttMov = ds.Tables("MOVPIC")
 
       'unità di carico: "8" e lUdC cifre; le sue righe sono ricevute per intero
-      If strBarcode.Length = lUdC + 1 And strBarcode.StartsWith("8") And IsNumeric(strBarcode) Then
+      If strBarcode Like "8" & New String("#"c, lUdC) Then
         dtrRighe = dttMov.Select("mp_idpall = '" & strBarcode & "'", "mp_riga")
         If dtrRighe.Length > 0 Then
           For Each dtr As DataRow In dtrRighe
@@ -495,12 +501,12 @@ Public Class CLERMRICM
         Select Case strCod.Substring(lPos, 2)
           Case "01", "02"
             'GTIN: 14 cifre
-            If lPos + 16 > strCod.Length OrElse Not IsNumeric(strCod.Substring(lPos + 2, 14)) Then Exit Do
+            If lPos + 16 > strCod.Length OrElse Not strCod.Substring(lPos + 2, 14) Like New String("#"c, 14) Then Exit Do
             strGtin = strCod.Substring(lPos + 2, 14)
             lPos += 16
           Case "17"
             'scadenza AAMMGG; il giorno 00 è l'ultimo del mese
-            If lPos + 8 > strCod.Length OrElse Not IsNumeric(strCod.Substring(lPos + 2, 6)) Then Exit Do
+            If lPos + 8 > strCod.Length OrElse Not strCod.Substring(lPos + 2, 6) Like "######" Then Exit Do
             Dim lAnno As Integer = 2000 + CInt(strCod.Substring(lPos + 2, 2))
             Dim lMese As Integer = CInt(strCod.Substring(lPos + 4, 2))
             Dim lGiorno As Integer = CInt(strCod.Substring(lPos + 6, 2))
@@ -578,7 +584,7 @@ Public Class CLERMRICM
   Public Overridable Function TestUdCGen(ByVal strUdC As String) As Boolean
     Try
       strUdC = strUdC.Trim
-      If Not (strUdC.Length = lUdC + 1 And strUdC.StartsWith("8") And IsNumeric(strUdC)) Then
+      If Not strUdC Like "8" & New String("#"c, lUdC) Then
         Segnala(oApp.Tr(Me, 133801000000000010, "Unità di carico |" & strUdC & "| non valida: deve iniziare per 8 ed avere |" & (lUdC + 1) & "| cifre"), "SUONOERR")
         Return False
       End If

@@ -47,6 +47,7 @@ Partial Public Class FRMRMRICM
             Else
                 Exit Sub
             End If
+            CaricaCombo()
 
             PannelloVisibile("ricm")
 
@@ -172,6 +173,7 @@ Partial Public Class FRMRMRICM
                 Else
                     Me.edBarcode.Text = ""
                     oCleRicm.strEAN128Barcode = ""
+                    grvRicm.FocusedRowHandle = dsRicm.Tables("MOVPIC").Rows.IndexOf(oCleRicm.dtrCurrent)
                 End If
 
                 'Valori di default di lotto e matricola

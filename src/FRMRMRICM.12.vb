@@ -84,9 +84,9 @@ Partial Public Class FRMRMRICM
             End If
 
             ' Counted packages keep the line's package-to-quantity ratio. Example: 10 packages for
-            ' 50 units, 40 counted, gives 10 / 50 * 40 = 8 packages. The ratio needs a non-zero
-            ' mp_quant.
-            oCleRicm.dtrCurrent.Item("mp_colliriscr") = (NTSCDec(oCleRicm.dtrCurrent.Item("mp_colli")) / NTSCDec(oCleRicm.dtrCurrent.Item("mp_quant"))) * NTSCDec(edQta.Text)
+            ' 50 units, 40 counted, gives 10 / 50 * 40 = 8 packages. A row with no expected
+            ' quantity (an article added to the document) counts one package a unit.
+            oCleRicm.dtrCurrent.Item("mp_colliriscr") = If(NTSCDec(oCleRicm.dtrCurrent.Item("mp_quant")) = 0, NTSCDec(edQta.Text), (NTSCDec(oCleRicm.dtrCurrent.Item("mp_colli")) / NTSCDec(oCleRicm.dtrCurrent.Item("mp_quant"))) * NTSCDec(edQta.Text))
 
             oCleRicm.dtrCurrent.Item("mp_quantriscr") = edQta.Text
 

@@ -71,7 +71,7 @@ Partial Public Class FRMRMRICM
                         Exit For
                     End If
                 Next
-                grcColonna.Visible = bUsata
+                If grcColonna.Visible <> bUsata Then grcColonna.Visible = bUsata
             Next
         Catch ex As Exception
             Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
@@ -92,7 +92,7 @@ Partial Public Class FRMRMRICM
         End Try
     End Sub
 
-    'Apre (prende in carico) la ricezione del documento scelto e mostra il pannello di ricezione
+    'Apre (prende in carico) la ricezione del documento scelto: pannello di ricezione con le sue righe
     Public Overridable Sub ApriRicm()
         Try
             If Not oCleRicm.ApriRicm(dtrEstremi) Then Exit Sub
@@ -101,8 +101,9 @@ Partial Public Class FRMRMRICM
                                   NTSCStr(IIf(NTSCStr(dtrEstremi("tm_serie")).Trim <> "", "/" & NTSCStr(dtrEstremi("tm_serie")).Trim, "")) & _
                                   "| del |" & NTSCDate(dtrEstremi("tm_datdoc")).ToShortDateString & "|")
 
-            If Not ApriEColoraRicm() Then Exit Sub
+            ' The panel first: its grid heights exist before the grid is bound and focused.
             PannelloVisibile("ricm")
+            ApriEColoraRicm()
         Catch ex As Exception
             Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try

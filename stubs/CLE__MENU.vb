@@ -7,7 +7,7 @@ Imports System.IO
 Namespace SytaVan
 
   Public Class CLE__MENU
-    Public App As New CLE__APP
+    Public App As CLE__APP
     Public oCleComm As Object
     Public ReportUseLastPrinter As Boolean
     Public ReportSetprinter As Boolean = True
@@ -19,8 +19,9 @@ Namespace SytaVan
 
     ''' <summary>Reads the settings file: one "key=value" a line. Host keys: Database, Ditta,
     ''' Operatore, ImageDir, ErrorLog, PrintLog, RunChildLog; program settings are
-    ''' PROGRAM\SECTION\SUB\NAME.</summary>
-    Public Sub New(ByVal strFile As String)
+    ''' PROGRAM\SECTION\SUB\NAME. oApplicazione: an app object of the caller's (a test's).</summary>
+    Public Sub New(ByVal strFile As String, Optional ByVal oApplicazione As CLE__APP = Nothing)
+      App = If(oApplicazione, New CLE__APP)
       strSettingsFile = Path.GetFullPath(strFile)
       If File.Exists(strSettingsFile) Then
         For Each strLine As String In File.ReadAllLines(strSettingsFile)

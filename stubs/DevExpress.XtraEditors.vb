@@ -219,8 +219,7 @@ Namespace DevExpress.XtraEditors
 
   ''' <summary>
   ''' A drop-down list bound to a table. Until ValueMember is given the binding is incomplete:
-  ''' SelectedValue answers Nothing and no SelectedIndexChanged is raised; once it is given, the
-  ''' selected row is announced.
+  ''' SelectedValue answers Nothing and no SelectedIndexChanged is raised.
   ''' </summary>
   Public Class ComboBoxEdit
     Inherits ComboBox
@@ -251,9 +250,10 @@ Namespace DevExpress.XtraEditors
       If ValueMember <> "" Or DataSource Is Nothing Then MyBase.OnSelectedIndexChanged(e)
     End Sub
 
-    Protected Overrides Sub OnValueMemberChanged(e As EventArgs)
-      MyBase.OnValueMemberChanged(e)
-      If ValueMember <> "" And SelectedIndex >= 0 Then MyBase.OnSelectedIndexChanged(e)
+    ''' <summary>A new list starts with no row chosen.</summary>
+    Protected Overrides Sub OnDataSourceChanged(e As EventArgs)
+      MyBase.OnDataSourceChanged(e)
+      If DataSource IsNot Nothing Then SelectedIndex = -1
     End Sub
   End Class
 

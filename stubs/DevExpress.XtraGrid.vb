@@ -139,7 +139,7 @@ Namespace DevExpress.XtraGrid.Columns
     End Function
 
     Protected Sub Aggiorna()
-      If View IsNot Nothing Then View.CostruisciColonne()
+      If View IsNot Nothing Then View.AggiornaColonna(Me)
     End Sub
   End Class
 
@@ -247,7 +247,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         Return Cm.Position
       End Get
       Set(value As Integer)
-        If Cm IsNot Nothing Then Cm.Position = value
+        If Cm Is Nothing Then Return
+        If value <> Cm.Position AndAlso Not ValidaRiga(Cm.Position) Then Return
+        Cm.Position = value
       End Set
     End Property
 
@@ -294,28 +296,37 @@ Namespace DevExpress.XtraGrid.Views.Base
     Protected Overridable Sub OnFocusedColumnChanged(ByVal e As FocusedColumnChangedEventArgs)
     End Sub
 
-    ''' <summary>Rebuilds the DataGridView's columns from Columns.</summary>
+    ''' <summary>Rebuilds the DataGridView's columns from Columns, in VisibleIndex order.</summary>
     Public Sub CostruisciColonne()
       If oGrid Is Nothing Then Return
       Dim dgv As DataGridView = oGrid.Dgv
-      Dim lstCol As New List(Of GridColumn)
-      For Each oCol As GridColumn In Columns
-        If oCol.Visible And oCol.VisibleIndex >= 0 Then lstCol.Add(oCol)
-      Next
-      lstCol.Sort(Function(a, b) a.VisibleIndex.CompareTo(b.VisibleIndex))
+      Dim lstCol As New List(Of GridColumn)(Columns)
+      lstCol.Sort(Function(a, b) If(a.VisibleIndex < 0, Integer.MaxValue, a.VisibleIndex).CompareTo(If(b.VisibleIndex < 0, Integer.MaxValue, b.VisibleIndex)))
       dgv.Columns.Clear()
       For Each oCol As GridColumn In lstCol
         Dim dgc As New DataGridViewTextBoxColumn
         dgc.Name = oCol.FieldName
         dgc.DataPropertyName = oCol.FieldName
-        dgc.HeaderText = oCol.Caption
-        dgc.Width = Math.Max(oCol.Width, 5)
-        dgc.DefaultCellStyle.Format = oCol.FormatString
         dgc.SortMode = DataGridViewColumnSortMode.NotSortable
         dgc.Tag = oCol
         dgv.Columns.Add(dgc)
+        AggiornaColonna(oCol)
       Next
       AggiornaModificabili()
+      ApplicaAspetto()
+    End Sub
+
+    ''' <summary>Caption, width, visibility and format of a column, in place.</summary>
+    Public Sub AggiornaColonna(ByVal oCol As GridColumn)
+      If oGrid Is Nothing Then Return
+      For Each dgc As DataGridViewColumn In oGrid.Dgv.Columns
+        If dgc.Tag Is oCol Then
+          dgc.HeaderText = oCol.Caption
+          dgc.Width = Math.Max(oCol.Width, 5)
+          dgc.DefaultCellStyle.Format = oCol.FormatString
+          If dgc.Visible <> oCol.Visible Then dgc.Visible = oCol.Visible
+        End If
+      Next
     End Sub
 
     Public Sub AggiornaModificabili()
@@ -351,15 +362,20 @@ Namespace DevExpress.XtraGrid.Views.Base
     End Sub
 
     Private Sub Dgv_RowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
-      Dim dtr As DataRow = GetDataRow(e.RowIndex)
-      If dtr Is Nothing Then Return
-      If Not oGrid.Dgv.IsCurrentRowDirty And dtr.RowState = DataRowState.Unchanged Then Return
+      If Not ValidaRiga(e.RowIndex) Then e.Cancel = True
+    End Sub
+
+    ''' <summary>Leaving a changed row: its edit is posted and NTSBeforeRowUpdate may keep it.</summary>
+    Private Function ValidaRiga(ByVal lRiga As Integer) As Boolean
+      Dim dtr As DataRow = GetDataRow(lRiga)
+      If dtr Is Nothing Then Return True
+      If Not oGrid.Dgv.IsCurrentRowDirty And dtr.RowState = DataRowState.Unchanged Then Return True
       oGrid.Dgv.EndEdit()
       Cm.EndCurrentEdit()
-      Dim eAllow As New RowAllowEventArgs(e.RowIndex)
+      Dim eAllow As New RowAllowEventArgs(lRiga)
       OnBeforeRowUpdate(eAllow)
-      If Not eAllow.Allow Then e.Cancel = True
-    End Sub
+      Return eAllow.Allow
+    End Function
 
     Public Sub BeginInit() Implements ISupportInitialize.BeginInit
     End Sub
