@@ -18,7 +18,7 @@ Namespace SytaVan
     Private ReadOnly dicReport As New Dictionary(Of Integer, String())
 
     ''' <summary>Reads the settings file: one "key=value" a line. Host keys: Database, Ditta,
-    ''' Operatore, ImageDir, ErrorLog, PrintLog, RunChildLog; program settings are
+    ''' Operatore, InputMode, ImageDir, ErrorLog, PrintLog, RunChildLog; program settings are
     ''' PROGRAM\SECTION\SUB\NAME. oApplicazione: an app object of the caller's (a test's).</summary>
     Public Sub New(ByVal strFile As String, Optional ByVal oApplicazione As CLE__APP = Nothing)
       App = If(oApplicazione, New CLE__APP)
@@ -33,6 +33,7 @@ Namespace SytaVan
       App.DbFile = Path.Combine(strDir, Impostazione("Database", "SytaVan.db"))
       App.Ditta = Impostazione("Ditta", "DEMO")
       App.Operatore = Impostazione("Operatore", Environment.UserName)
+      App.strInputMode = Impostazione("InputMode", "STD")
       App.ChildImageDir = Path.Combine(strDir, Impostazione("ImageDir", "Images"))
       App.ErrorLogFile = Path.Combine(strDir, Impostazione("ErrorLog", "errori.log"))
       strPrintLog = Path.Combine(strDir, Impostazione("PrintLog", "stampe.log"))

@@ -339,6 +339,7 @@ Namespace DevExpress.XtraGrid.Views.Base
     Protected Overridable Sub ApplicaAspetto()
       If oGrid Is Nothing Then Return
       oGrid.Dgv.DefaultCellStyle.Font = Appearance.Row.Font
+      oGrid.Dgv.RowTemplate.Height = Appearance.Row.Font.Height + 6
       oGrid.Dgv.ColumnHeadersDefaultCellStyle.Font = Appearance.HeaderPanel.Font
     End Sub
 

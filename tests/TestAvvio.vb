@@ -13,4 +13,34 @@ Public Class TestAvvio
     Premi(frm.cmdEsci)
     Assert.IsTrue(frm.IsDisposed Or Not frm.Visible)
   End Sub
+
+  <Test>
+  Public Sub LeScelteDelleOpzioniSopravvivonoAlRiavvio()
+    frm.ckUbic.Checked = True
+    frm.ckBestfit.Checked = False
+    Premi(frm.cmdEsci)
+    Avvia()
+    Assert.IsTrue(frm.ckUbic.Checked)
+    Assert.IsFalse(frm.ckBestfit.Checked)
+  End Sub
+End Class
+
+''' <summary>LogisticaVersoSchermo "O" and the BIGCHAR input mode: landscape layout, larger fonts.</summary>
+<TestFixture>
+Public Class TestAvvioOrizzontale
+  Inherits Banco
+
+  Protected Overrides Function Impostazioni() As String
+    Return "OPZIONI\.\.\LogisticaVersoSchermo=O" & vbLf & "InputMode=BIGCHAR"
+  End Function
+
+  <Test>
+  Public Sub MenuADestraECaratteriGrandi()
+    NuovaRicezione()
+    Assert.AreEqual(DockStyle.Right, frm.pnMenu.Dock)
+    Assert.LessOrEqual(frm.grRicm.Right, frm.pnMenu.Left)
+    Assert.Greater(frm.pnMenu.Height, frm.pnMenu.Width)
+    Assert.Greater(frm.grvRicm.Appearance.Row.Font.Size, Control.DefaultFont.Size)
+    Assert.Greater(frm.edBarcode.Font.Size, Control.DefaultFont.Size)
+  End Sub
 End Class
