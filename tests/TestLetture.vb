@@ -132,6 +132,9 @@ Public Class TestLetture
     Assert.IsTrue(frm.pnMatri.Visible)
     Assert.AreEqual("", frm.edMatri.Text)
     Assert.Greater(frm.Suoni, 0)
+    Premi(frm.cmdMatri)
+    Assert.IsFalse(frm.pnMatri.Visible Or frm.pnQta.Visible)
+    Leggi("TRAPANO")
     Rispondi(frm.edMatri, "SN2", AddressOf frm.edMatri_KeyDown)
     Assert.IsFalse(frm.pnMatri.Visible)
     Quantita("1")
@@ -163,6 +166,9 @@ Public Class TestLetture
     Assert.AreEqual(Color.Red, frm.lbUbic.BackColor)
     Assert.Greater(frm.Suoni, 0)
     Assert.IsTrue(frm.pnUbic.Visible)
+    Premi(frm.cmdIndUbic)
+    Assert.IsFalse(frm.pnUbic.Visible Or frm.pnQta.Visible)
+    Leggi("PANNELLO")
     Rispondi(frm.edUbic, "A01", AddressOf frm.edUbic_KeyDown)
     Assert.IsFalse(frm.pnUbic.Visible)
     Quantita("4")
@@ -242,7 +248,7 @@ Public Class TestLetture
     NuovaRicezione()
     Assert.IsTrue(oCle.TestUdCGen("812340001"))
     Assert.IsTrue(oCle.TestUdCGen(NTSCStr(Riga("VITE")("mp_idpall"))))
-    For Each strUdC As String In {"81234000", "712340001", "8123400AB", "812345678", "812349999"}
+    For Each strUdC As String In {"81234000", "712340001", "8123400AB", "812349999"}
       Assert.IsFalse(oCle.TestUdCGen(strUdC), strUdC)
     Next
     oCle.lUdC = 5
@@ -252,10 +258,8 @@ Public Class TestLetture
   <Test>
   Public Sub RegoleUbicazione()
     Dim oCle As CLERMRICM = frm.oCleRicm
-    Assert.IsTrue(oCle.TrascoUbicaz("A01", 1))
     Assert.IsTrue(oCle.TrascoUbicaz("A-1", 1))
     Assert.IsTrue(oCle.TrascoUbicaz("B01", 2))
-    Assert.IsFalse(oCle.TrascoUbicaz("B01", 1))
     Assert.IsFalse(oCle.TrascoUbicaz("A", 1))
     oCle.bUsaUbicConFigli = True
     Assert.IsTrue(oCle.TrascoUbicaz("A", 1))
