@@ -176,6 +176,11 @@ Public Class CLERMRICM
       BeginTrans()
       For Each dtr As DataRow In ds.Tables("MOVPIC").Rows
         If dtr.RowState = DataRowState.Added Or dtr.RowState = DataRowState.Modified Then
+          'una UdC cambiata in griglia non valida o già usata non si salva: la riga resta da correggere
+          If dtr.RowState = DataRowState.Modified AndAlso NTSCStr(dtr("mp_idpall")) <> NTSCStr(dtr("mp_idpall", DataRowVersion.Original)) AndAlso Not TestUdCGen(NTSCStr(dtr("mp_idpall"))) Then
+            RollbackTrans()
+            Return False
+          End If
           dRiscr = NTSCDec(dtr("mp_quantriscr"))
           'completa quando il riscontrato arriva al previsto; accettata con SettaControllo resta completa
           If dtr.RowState = DataRowState.Added OrElse NTSCDec(dtr("mp_quantriscr", DataRowVersion.Original)) <> dRiscr Then

@@ -302,6 +302,8 @@ Public Class TestLettureEtichetteGeneriche
     SbloccaGriglia()
     Modifica(Riga("VITE"), "mp_idpall", "123")
     StringAssert.Contains("non è valida", oApp.Ultimo)
+    frm.grvRicm.FocusedRowHandle = 1
+    Assert.AreEqual(0, frm.grvRicm.FocusedRowHandle)
     Assert.AreEqual("", Salvato("VITE", "mp_idpall"))
     Modifica(Riga("VITE"), "mp_idpall", "812340001")
     Assert.AreEqual("812340001", Salvato("VITE", "mp_idpall"))
