@@ -225,6 +225,8 @@ Partial Public Class FRMRMRICM
             End If
 
             Salva()
+            ' The prompts are over: the next scan goes to the barcode field.
+            edBarcode.Focus()
 
         Catch ex As Exception
             Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
