@@ -118,6 +118,8 @@ Partial Public Class FRMRMRICM
 
             If Not oCleRicm.CaricaRicm(dtrEstremi, strFiltro, dsRicm) Then Return False
 
+            ' The grid lets go of the old rows before its source takes the new ones.
+            grRicm.DataSource = Nothing
             dcRicm.DataSource = dsRicm.Tables("MOVPIC")
             grRicm.DataSource = dcRicm
 

@@ -112,10 +112,14 @@ INSERT INTO movmag (codditt, mm_tipork, mm_anno, mm_serie, mm_numdoc, mm_riga, m
 
   <TearDown>
   Public Sub Chiudi()
-    If frm.IsDisposed Then Return
-    frm.PannelloVisibile("iniz")
-    frm.Close()
-    frm.Dispose()
+    If Not frm.IsDisposed Then
+      frm.PannelloVisibile("iniz")
+      frm.Close()
+      frm.Dispose()
+    End If
+    ' An exception caught by the form's handlers is a fault even when the test saw nothing.
+    Dim strLog As String = Path.Combine(strDir, "errori.log")
+    If File.Exists(strLog) Then Assert.Fail(File.ReadAllText(strLog))
   End Sub
 
   Protected Sub Premi(ByVal cmd As Button)
