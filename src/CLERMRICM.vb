@@ -478,7 +478,7 @@ Public Class CLERMRICM
   End Function
 
   Public Overridable Function TrovaArticoloEAN128(ByVal strBarcode As String, ByRef strArt As String) As Boolean
-    Dim strCod As String = strBarcode.Trim
+    Dim strCod As String = ConSeparatori(strBarcode).Trim
     Dim strGtin As String = ""
     Dim lPos As Integer = 0
     Dim lFine As Integer
@@ -739,6 +739,23 @@ Public Class CLERMRICM
   Private Sub Segnala(ByVal strMessaggio As String, Optional ByVal strTipo As String = "ERRORE")
     ThrowRemoteEvent(New NTSEventArgs(strTipo, strMessaggio))
   End Sub
+
+  'il separatore GS (Ctrl+], che la casella non scrive) torna al suo posto nel testo: i tasti letti si contano dalla fine
+  Private Function ConSeparatori(ByVal strTesto As String) As String
+    Dim strTasti() As String = strEAN128Barcode.Split("§"c)
+    Dim lPos As Integer = strTesto.Length
+    For i As Integer = strTasti.Length - 1 To 1 Step -1
+      If lPos <= 0 Then Exit For
+      Select Case strTasti(i)
+        Case "", "Enter", "Return", "ShiftKey", "ControlKey", "Menu"
+        Case "OemCloseBrackets", "Oem6"
+          If strTasti(i - 1) = "ControlKey" Then strTesto = strTesto.Insert(lPos, Chr(29)) Else lPos -= 1
+        Case Else
+          lPos -= 1
+      End Select
+    Next
+    Return strTesto
+  End Function
 
   Private Function TipiDoc() As String
     Return "'L', 'M', 'N', 'Z'" & IIf(bAncheOrdForn, ", 'O'", "").ToString

@@ -314,6 +314,8 @@ Partial Public Class FRMRMRICM
                                 edBarcode.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
                                     NTSSendKeys.SendWait(0, e.KeyCode.ToString)
+                                ElseIf e.KeyCode.ToString.Length = 2 AndAlso e.KeyCode.ToString.StartsWith("D") Then
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString.Substring(1))
                                 Else
                                     edBarcode_KeyDown(Me, e)
                                 End If

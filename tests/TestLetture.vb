@@ -81,6 +81,30 @@ Public Class TestLetture
   End Sub
 
   <Test>
+  Public Sub SeparatoreGSDelloScannerChiudeIlLotto()
+    NuovaRicezione()
+    For Each c As Char In "0108012345678901" & "10LOTZ" & "]" & "17271130"
+      If c = "]"c Then frm.edBarcode_KeyDown(frm.edBarcode, New KeyEventArgs(Keys.ControlKey))
+      frm.edBarcode_KeyDown(frm.edBarcode, New KeyEventArgs(If(c = "]"c, Keys.OemCloseBrackets, CType(Asc(c), Keys))))
+    Next
+    Leggi("0108012345678901" & "10LOTZ" & "17271130")
+    Assert.AreEqual("LOTZ", Riga("LATTE")("mp_codalflot"))
+    Assert.AreEqual(#11/30/2027#, NTSCDate(Riga("LATTE")("mp_datscadlot")))
+  End Sub
+
+  <Test>
+  Public Sub PrimaCifraDopoUnaRichiestaAnnullataVaAlBarcode()
+    NuovaRicezione(1001, 2)
+    Leggi("4000001")
+    Premi(frm.cmdQta)
+    Assert.IsFalse(frm.edBarcode.Focused)
+    frm.FRMRMRICM_KeyDown(frm, New KeyEventArgs(Keys.D8))
+    frm.edBarcode.Text &= "12345678"
+    frm.edBarcode_KeyDown(frm.edBarcode, Invio)
+    Assert.AreEqual(50D, NTSCDec(Valore("SELECT mp_quantriscr FROM movpic WHERE mp_idpall = '812345678'")))
+  End Sub
+
+  <Test>
   Public Sub UnitaDiCaricoRiceveLeSueRigheSenzaChiedereLaQuantita()
     NuovaRicezione(1001, 2)
     Leggi("812345678")
