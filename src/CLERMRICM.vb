@@ -136,13 +136,16 @@ Public Class CLERMRICM
 
   Public Overridable Function ApriRicm(ByVal dtrEstremi As DataRow) As Boolean
     Try
-      'la ricezione passa a questo operatore
+      'la ricezione sospesa, o aperta da questo operatore, passa a questo operatore
       lIdPick = TrovaIdPick(dtrEstremi)
       If lIdPick = 0 Then
         Segnala(oApp.Tr(Me, 133801000000000003, "Ricezione del documento non trovata"))
         Return False
       End If
-      Execute("UPDATE testpac SET tp_stato = 'A', tp_opnome = @p2 WHERE codditt = @p0 AND tp_idpick = @p1", strDittaCorrente, lIdPick, oApp.Operatore)
+      If Execute("UPDATE testpac SET tp_stato = 'A', tp_opnome = @p2 WHERE codditt = @p0 AND tp_idpick = @p1 AND (tp_stato = 'S' OR tp_opnome = @p2)", strDittaCorrente, lIdPick, oApp.Operatore) = 0 Then
+        Segnala(oApp.Tr(Me, 133801000000000013, "Il documento è stato preso in carico da un altro operatore"))
+        Return False
+      End If
       Return True
     Catch ex As Exception
       Segnala(ex.Message)
@@ -628,7 +631,8 @@ Public Class CLERMRICM
     Try
       If Not SalvaRicm(ds) Then Return False
       lId = TrovaIdPick(dtrEstremi)
-      lRiga = NTSCInt(ExecuteScalar("SELECT MIN(mp_riga) FROM movpic WHERE codditt = @p0 AND mp_idpick = @p1 AND mp_idpall = @p2", strDittaCorrente, lId, strIdPall))
+      'la prima riga della UdC che ha più della quantità chiesta
+      lRiga = NTSCInt(ExecuteScalar("SELECT mp_riga FROM movpic WHERE codditt = @p0 AND mp_idpick = @p1 AND mp_idpall = @p2 ORDER BY mp_quant > @p3 DESC, mp_riga LIMIT 1", strDittaCorrente, lId, strIdPall, dQta))
       If lRiga = 0 Then
         Segnala(oApp.Tr(Me, 133801000000000012, "Unità di carico |" & strIdPall & "| non trovata nella ricezione"))
         Return False
@@ -915,6 +919,10 @@ Public Class CLERMRICM
       dttRiga = OpenQuery("SELECT * FROM movpic WHERE codditt = @p0 AND mp_idpick = @p1 AND mp_riga = @p2", strDittaCorrente, lId, lRiga)
       dtrVecchia = dttRiga.Rows(0)
       dQuant = NTSCDec(dtrVecchia("mp_quant"))
+      If dQta >= dQuant Then
+        Segnala(oApp.Tr(Me, 133801000000000014, "La quantità specificata è superiore o uguale a quella attualmente riscontrata"))
+        Return False
+      End If
       dColli = NTSCDec(dtrVecchia("mp_colli"))
       dRiscr = NTSCDec(dtrVecchia("mp_quantriscr"))
       dColliRiscr = NTSCDec(dtrVecchia("mp_colliriscr"))

@@ -40,10 +40,10 @@ Partial Public Class FRMRMRICM
             ' panel unchanged.
             If NTSCStr(Me.dttEstremiTmp.Rows(0).Item("tm_vistato")) = "E" Then
                 'Nuovo documento
-                NuovoRicm()
+                If Not NuovoRicm() Then Exit Sub
             ElseIf NTSCStr(Me.dttEstremiTmp.Rows(0).Item("tm_vistato")) = "P" Then
                 'Apri movimento
-                ApriRicm()
+                If Not ApriRicm() Then Exit Sub
             Else
                 Exit Sub
             End If

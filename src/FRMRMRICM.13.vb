@@ -83,19 +83,19 @@ Partial Public Class FRMRMRICM
 #Region "Ricezione"
 
     'Crea la ricezione del documento scelto e la apre
-    Public Overridable Sub NuovoRicm()
+    Public Overridable Function NuovoRicm() As Boolean
         Try
-            If Not oCleRicm.CreaRicm(dtrEstremi) Then Exit Sub
-            ApriRicm()
+            If Not oCleRicm.CreaRicm(dtrEstremi) Then Return False
+            Return ApriRicm()
         Catch ex As Exception
             Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
-    End Sub
+    End Function
 
     'Apre (prende in carico) la ricezione del documento scelto: pannello di ricezione con le sue righe
-    Public Overridable Sub ApriRicm()
+    Public Overridable Function ApriRicm() As Boolean
         Try
-            If Not oCleRicm.ApriRicm(dtrEstremi) Then Exit Sub
+            If Not oCleRicm.ApriRicm(dtrEstremi) Then Return False
 
             lbDocu.Text = oApp.Tr(Me, 133802000000000001, "Doc. |" & NTSCStr(dtrEstremi("tm_tipork")) & "| n° |" & NTSCInt(dtrEstremi("tm_numdoc")) & _
                                   NTSCStr(IIf(NTSCStr(dtrEstremi("tm_serie")).Trim <> "", "/" & NTSCStr(dtrEstremi("tm_serie")).Trim, "")) & _
@@ -103,11 +103,11 @@ Partial Public Class FRMRMRICM
 
             ' The panel first: its grid heights exist before the grid is bound and focused.
             PannelloVisibile("ricm")
-            ApriEColoraRicm()
+            Return ApriEColoraRicm()
         Catch ex As Exception
             Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
-    End Sub
+    End Function
 
     '(Ri)carica le righe della ricezione col filtro scelto, colorate per stato
     Public Overridable Function ApriEColoraRicm() As Boolean

@@ -99,6 +99,25 @@ Public Class TestRicezione
   End Sub
 
   <Test>
+  Public Sub UnitaDiCaricoNonIniziaNePrendeLaRicezioneApertaDaUnAltroOperatore()
+    Premi(frm.cmdUDC)
+    frm.edBarcodeUdc.Text = "812345678"
+    frm.edBarcodeUdc_KeyDown(frm.edBarcodeUdc, Invio)
+    oDb.Execute("UPDATE testmag SET tm_vistato = 'P' WHERE tm_numdoc = 2; INSERT INTO testpac (codditt, tp_idpick, tp_mxtipork, tp_mxanno, tp_mxserie, tp_mxnumdoc, tp_opnome) VALUES ('DEMO', 7, 'M', 2026, 'A', 2, 'LUIGI')")
+    For Each strAtteso As String In {"La ricezione è già stata iniziata da un altro operatore", "Il documento è stato preso in carico da un altro operatore"}
+      Premi(frm.cmdConfermaUdC)
+      Assert.AreEqual("ERR " & strAtteso, oApp.Ultimo)
+      Assert.IsTrue(frm.pnUdc.Visible And Not frm.pnRicm.Visible)
+      Assert.AreEqual("LUIGI A", Valore("SELECT tp_opnome || ' ' || tp_stato FROM testpac"))
+      frm.edBarcodeUdc.Text = "812345678"
+      frm.edBarcodeUdc_KeyDown(frm.edBarcodeUdc, Invio)
+    Next
+    oDb.Execute("UPDATE testpac SET tp_opnome = 'MARIO'")
+    Premi(frm.cmdConfermaUdC)
+    Assert.IsTrue(frm.pnRicm.Visible)
+  End Sub
+
+  <Test>
   Public Sub CancellaRimuoveLaRicezioneEIlDocumentoTornaDaRicevere()
     NuovaRicezione()
     Premi(frm.cmdOpzioni)

@@ -102,6 +102,18 @@ Public Class TestStrumenti
   End Sub
 
   <Test>
+  Public Sub SpezzaSuUnaUdCDiPiuRighePrendeUnaRigaCheHaLaQuantita()
+    oDb.Execute("UPDATE movmag SET mm_quant = 3 WHERE mm_numdoc = 2 AND mm_riga = 1; INSERT INTO movmag (codditt, mm_tipork, mm_anno, mm_serie, mm_numdoc, mm_riga, mm_codart, mm_unmis, mm_colli, mm_quant, mm_magaz, mm_idpall)" & _
+                " VALUES ('DEMO', 'M', 2026, 'A', 2, 3, 'PANNELLO', 'PZ', 1, 10, 1, '812345678')")
+    NuovaRicezione(1001, 2)
+    Premi(frm.cmdStrum)
+    Focalizza(3)
+    oApp.Testi.Enqueue("5")
+    Premi(frm.cmdSpezza)
+    CollectionAssert.AreEqual({"1 VITE 3", "2 VITE 5", "3 PANNELLO 5", "4 PANNELLO 5"}, Righe("mp_riga, mp_codart, mp_quant"))
+  End Sub
+
+  <Test>
   Public Sub StampaEtichetteDellaRigaSceltaUnaACollo()
     TieniEtichette()
     NuovaRicezione(1001, 2)
