@@ -28,11 +28,16 @@ Partial Public Class FRMRMRICM
                 pnBarra.Width = 60
             Next
 
-            ' Barcode bar, grid and location buttons leave the right side to the menu bar.
+            ' Barcode bar, grid and location buttons leave the right side to the menu bar; with no bar
+            ' below, filter caption and location buttons go down into the strip the shrunk grid leaves.
             pnBC.Width = pnRicm.Width - 60
             grRicm.Width = pnRicm.Width - 66
-            cmdGiub.Left -= 60
-            cmdSiub.Left -= 60
+            cmdGiub.Location += New Size(-60, pnMenu.Height)
+            cmdSiub.Location += New Size(-60, pnMenu.Height)
+            lbFiltro.Top += pnMenu.Height
+            ' The filter panel covers the whole form here (ActivatedFirst): shown, it comes up over the
+            ' receiving panel.
+            AddHandler pnFiltro.VisibleChanged, Sub() pnFiltro.BringToFront()
         Catch ex As Exception
             Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try

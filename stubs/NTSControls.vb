@@ -16,6 +16,30 @@ Namespace SytaVan
     Inherits DevExpress.XtraEditors.SimpleButton
     Public Property ImageText As String = ""
     Public Property NTSContextMenu As Object
+
+    Private bNascosto As Boolean
+    Private szDistanza As Size
+
+    ' Mono lays out no hidden anchored control: a hidden button keeps its distance from its
+    ' parent's right and bottom edges and takes it back when it is shown.
+    Protected Overrides Sub SetVisibleCore(value As Boolean)
+      If value And bNascosto And Parent IsNot Nothing Then
+        Dim pt As Point = Location
+        If (Anchor And (AnchorStyles.Left Or AnchorStyles.Right)) = AnchorStyles.Right Then pt.X = Parent.ClientSize.Width - szDistanza.Width - Width
+        If (Anchor And (AnchorStyles.Top Or AnchorStyles.Bottom)) = AnchorStyles.Bottom Then pt.Y = Parent.ClientSize.Height - szDistanza.Height - Height
+        Location = pt
+      End If
+      If Not value And Not bNascosto Then
+        bNascosto = True
+        TieniDistanza()
+      End If
+      bNascosto = Not value
+      MyBase.SetVisibleCore(value)
+    End Sub
+
+    Private Sub TieniDistanza() Handles MyBase.LocationChanged, MyBase.ParentChanged
+      If bNascosto And Parent IsNot Nothing Then szDistanza = Parent.ClientSize - New Size(Right, Bottom)
+    End Sub
   End Class
 
   Public Class NTSLabel

@@ -43,4 +43,28 @@ Public Class TestAvvioOrizzontale
     Assert.Greater(frm.grvRicm.Appearance.Row.Font.Size, Control.DefaultFont.Size)
     Assert.Greater(frm.edBarcode.Font.Size, Control.DefaultFont.Size)
   End Sub
+
+  <Test>
+  Public Sub FiltroRigheSiApreSopraLaRicezione()
+    NuovaRicezione()
+    Premi(frm.cmdStrum)
+    Premi(frm.cmdVistrattato)
+    Assert.AreSame(frm.pnFiltro, frm.GetChildAtPoint(frm.cbFiltro.Location))
+    frm.cbFiltro.SelectedValue = "S"
+    Assert.AreEqual(0, frm.grvRicm.RowCount)
+    Premi(frm.cmdIndFiltro)
+    Assert.IsTrue(frm.pnStrum.Visible And Not frm.pnFiltro.Visible)
+  End Sub
+
+  <Test>
+  Public Sub GiacenzaESituazSottoLaGriglia()
+    NuovaRicezione()
+    Dim dgv As DataGridView = frm.grRicm.Dgv
+    dgv.CurrentCell = dgv(dgv.Columns("mp_ubicaz").Index, 0)
+    For Each cmd As Button In {frm.cmdGiub, frm.cmdSiub}
+      Assert.IsTrue(cmd.Visible)
+      Assert.GreaterOrEqual(cmd.Top, frm.grRicm.Bottom)
+      Assert.LessOrEqual(cmd.Bottom, frm.pnRicm.ClientSize.Height)
+    Next
+  End Sub
 End Class
