@@ -20,7 +20,7 @@ Namespace DevExpress.XtraGrid
   Public Class GridControl
     Inherits UserControl
     Implements ISupportInitialize
-    Public ReadOnly Dgv As New DataGridView
+    Public ReadOnly Dgv As New Griglia
     Public ReadOnly Property EmbeddedNavigator As New EmbeddedNavigator
     Public ReadOnly Property ViewCollection As New List(Of BaseView)
     Private oDataSource As Object
@@ -60,6 +60,26 @@ Namespace DevExpress.XtraGrid
     Public Sub BeginInit() Implements ISupportInitialize.BeginInit
     End Sub
     Public Sub EndInit() Implements ISupportInitialize.EndInit
+    End Sub
+  End Class
+
+  ''' <summary>Mono's DataGridView raises no RowValidating: moving to another row raises it here, and Cancel keeps the row.</summary>
+  Public Class Griglia
+    Inherits DataGridView
+    Protected Overrides Function SetCurrentCellAddressCore(ByVal lCol As Integer, ByVal lRiga As Integer, ByVal bAncora As Boolean, ByVal bValida As Boolean, ByVal bMouse As Boolean) As Boolean
+      If CurrentCell IsNot Nothing AndAlso lRiga <> CurrentCell.RowIndex Then
+        Dim e As New DataGridViewCellCancelEventArgs(CurrentCell.ColumnIndex, CurrentCell.RowIndex)
+        OnRowValidating(e)
+        ' The row is kept: once the tap or key is done with, its cell is the selected one again.
+        If e.Cancel Then BeginInvoke(New MethodInvoker(AddressOf SelezionaCorrente))
+        If e.Cancel Then Return False
+      End If
+      Return MyBase.SetCurrentCellAddressCore(lCol, lRiga, bAncora, bValida, bMouse)
+    End Function
+
+    Private Sub SelezionaCorrente()
+      ClearSelection()
+      If CurrentCell IsNot Nothing Then CurrentCell.Selected = True
     End Sub
   End Class
 
@@ -197,6 +217,7 @@ Namespace DevExpress.XtraGrid.Views.Base
     Implements ISupportInitialize
     Private oGrid As GridControl
     Private oColonnaPrec As GridColumn
+    Private lRigaModificata As Integer = -1
     Public Property Name As String = ""
     Public ReadOnly Property Columns As New GridColumnCollection(Me)
     Public ReadOnly Property Appearance As New ViewAppearances
@@ -300,6 +321,7 @@ Namespace DevExpress.XtraGrid.Views.Base
     Public Sub CostruisciColonne()
       If oGrid Is Nothing Then Return
       Dim dgv As DataGridView = oGrid.Dgv
+      lRigaModificata = -1
       Dim lstCol As New List(Of GridColumn)(Columns)
       lstCol.Sort(Function(a, b) If(a.VisibleIndex < 0, Integer.MaxValue, a.VisibleIndex).CompareTo(If(b.VisibleIndex < 0, Integer.MaxValue, b.VisibleIndex)))
       dgv.Columns.Clear()
@@ -350,6 +372,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Private Sub Dgv_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
       If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Return
+      lRigaModificata = e.RowIndex
       OnCellValueChanged(New CellValueChangedEventArgs(e.RowIndex, CType(oGrid.Dgv.Columns(e.ColumnIndex).Tag, GridColumn), oGrid.Dgv(e.ColumnIndex, e.RowIndex).Value))
     End Sub
 
@@ -366,15 +389,14 @@ Namespace DevExpress.XtraGrid.Views.Base
       If Not ValidaRiga(e.RowIndex) Then e.Cancel = True
     End Sub
 
-    ''' <summary>Leaving a changed row: its edit is posted and NTSBeforeRowUpdate may keep it.</summary>
+    ''' <summary>Leaving a row edited in the grid: its edit is posted and NTSBeforeRowUpdate may keep it.</summary>
     Private Function ValidaRiga(ByVal lRiga As Integer) As Boolean
-      Dim dtr As DataRow = GetDataRow(lRiga)
-      If dtr Is Nothing Then Return True
-      If Not oGrid.Dgv.IsCurrentRowDirty And dtr.RowState = DataRowState.Unchanged Then Return True
       oGrid.Dgv.EndEdit()
+      If lRiga <> lRigaModificata OrElse GetDataRow(lRiga) Is Nothing Then Return True
       Cm.EndCurrentEdit()
       Dim eAllow As New RowAllowEventArgs(lRiga)
       OnBeforeRowUpdate(eAllow)
+      If eAllow.Allow Then lRigaModificata = -1
       Return eAllow.Allow
     End Function
 

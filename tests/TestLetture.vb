@@ -192,6 +192,30 @@ Public Class TestLetture
   End Sub
 
   <Test>
+  Public Sub RigaModificataInGrigliaSalvataLasciandola()
+    NuovaRicezione()
+    SbloccaGriglia()
+    Dim dgv As DataGridView = frm.grRicm.Dgv
+    dgv.CurrentCell = dgv("mp_ubicaz", 4)
+    dgv.BeginEdit(True)
+    dgv.EditingControl.Text = "A01"
+    dgv.CurrentCell = dgv("mp_codart", 0)
+    Assert.AreEqual("A01", Salvato("PANNELLO", "mp_ubicaz"))
+  End Sub
+
+  <Test>
+  Public Sub AnnullaDopoUnaUdCScartaAncheLaRigaLettaPrima()
+    oDb.Execute("UPDATE movmag SET mm_idpall = '812300001' WHERE mm_numdoc = 1 AND mm_riga IN (2, 5)")
+    NuovaRicezione()
+    Leggi("PANNELLO")
+    Quantita("3")
+    Leggi("812300001")
+    Premi(frm.cmdLotto)
+    Assert.AreEqual(3D, NTSCDec(Salvato("PANNELLO", "mp_quantriscr")))
+    Assert.AreEqual(0D, NTSCDec(Salvato("LATTE", "mp_quantriscr")))
+  End Sub
+
+  <Test>
   Public Sub TastiDelPannelloVannoAlCampoDellaRichiestaAperta()
     NuovaRicezione()
     frm.grRicm.Dgv.Focus()
@@ -302,8 +326,8 @@ Public Class TestLettureEtichetteGeneriche
     SbloccaGriglia()
     Modifica(Riga("VITE"), "mp_idpall", "123")
     StringAssert.Contains("non è valida", oApp.Ultimo)
-    frm.grvRicm.FocusedRowHandle = 1
-    Assert.AreEqual(0, frm.grvRicm.FocusedRowHandle)
+    frm.grRicm.Dgv.CurrentCell = frm.grRicm.Dgv("mp_codart", 1)
+    Assert.AreEqual(0, frm.grRicm.Dgv.CurrentCell.RowIndex)
     Assert.AreEqual("", Salvato("VITE", "mp_idpall"))
     Modifica(Riga("VITE"), "mp_idpall", "812340001")
     Assert.AreEqual("812340001", Salvato("VITE", "mp_idpall"))
