@@ -297,12 +297,15 @@ Namespace DevExpress.XtraGrid.Views.Base
       If oGrid IsNot Nothing Then oGrid.Dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
     End Sub
 
-    ''' <summary>Moves the current cell to the next (+1) or previous (-1) column.</summary>
+    ''' <summary>Moves the current cell to the next (+1) or previous (-1) visible column.</summary>
     Protected Sub SpostaColonna(ByVal lDelta As Integer)
       Dim dgv As DataGridView = oGrid.Dgv
       If dgv.Rows.Count = 0 Or dgv.Columns.Count = 0 Then Return
       Dim lRiga As Integer = Math.Max(FocusedRowHandle, 0)
       Dim lCol As Integer = If(dgv.CurrentCell Is Nothing, 0, dgv.CurrentCell.ColumnIndex + lDelta)
+      While lCol >= 0 AndAlso lCol < dgv.Columns.Count AndAlso Not dgv.Columns(lCol).Visible
+        lCol += lDelta
+      End While
       If lCol < 0 Or lCol >= dgv.Columns.Count Then Return
       dgv.CurrentCell = dgv(lCol, lRiga)
     End Sub

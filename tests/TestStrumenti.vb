@@ -248,6 +248,21 @@ Public Class TestStrumenti
   End Sub
 
   <Test>
+  Public Sub FrecceDelleColonneSaltanoLeNascosteESiFermanoAgliEstremi()
+    NuovaRicezione()
+    Premi(frm.cmdMov)
+    Dim dgv As DataGridView = frm.grRicm.Dgv
+    dgv.CurrentCell = dgv("mp_quant", 0)
+    Premi(frm.cmdSxricm)
+    Premi(frm.cmdSxricm)
+    Assert.AreEqual("mp_codart", dgv.CurrentCell.OwningColumn.Name)
+    Dim strUltima As String = dgv.Columns.Cast(Of DataGridViewColumn).Last(Function(c) c.Visible).Name
+    dgv.CurrentCell = dgv(strUltima, 0)
+    Premi(frm.cmdDxricm)
+    Assert.AreEqual(strUltima, dgv.CurrentCell?.OwningColumn.Name)
+  End Sub
+
+  <Test>
   Public Sub MenuLateraliSiAlternanoEFrecceMuovonoLaGriglia()
     NuovaRicezione()
     Premi(frm.cmdMov)
