@@ -250,10 +250,10 @@ Namespace DevExpress.XtraEditors
       If ValueMember <> "" Or DataSource Is Nothing Then MyBase.OnSelectedIndexChanged(e)
     End Sub
 
-    ''' <summary>A new list starts with no row chosen.</summary>
+    ''' <summary>A new list shows its first row chosen; the first list, once ValueMember is given.</summary>
     Protected Overrides Sub OnDataSourceChanged(e As EventArgs)
       MyBase.OnDataSourceChanged(e)
-      If DataSource IsNot Nothing Then SelectedIndex = -1
+      If DataSource IsNot Nothing Then SelectedIndex = If(ValueMember = "" Or Items.Count = 0, -1, 0)
     End Sub
   End Class
 

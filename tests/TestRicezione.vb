@@ -57,6 +57,17 @@ Public Class TestRicezione
   End Sub
 
   <Test>
+  Public Sub NuovoDopoAnnullaMostraIlPrimoFornitoreScelto()
+    Premi(frm.cmdNuovo)
+    Premi(frm.cmdAnnulla)
+    Premi(frm.cmdNuovo)
+    Assert.AreEqual(0, frm.cbForn.SelectedIndex)
+    StringAssert.StartsWith("BIANCHI CLIENTE", frm.cbForn.Text)
+    Premi(frm.cmdConferma)
+    Assert.IsTrue(frm.pnRicm.Visible)
+  End Sub
+
+  <Test>
   Public Sub ApriRiapreLaRicezioneSospesaConLeSueQuantita()
     NuovaRicezione()
     Leggi("VITE")
