@@ -191,3 +191,9 @@ CREATE TABLE ttstmats (
   ts_quant REAL,
   PRIMARY KEY (codditt, instid, ts_riga)
 );
+
+-- last instance id given for each staging table (ttstmats), shared by all programs on the database
+CREATE TABLE tblinstid (
+  ti_tabella TEXT NOT NULL PRIMARY KEY,
+  ti_instid INTEGER NOT NULL
+);

@@ -96,8 +96,9 @@ Namespace SytaVan
       Return Nothing
     End Function
 
+    ''' <summary>A new instance id: the last one given is kept in the database, so no two calls, from any program, get the same.</summary>
     Public Function GetTblInstId(ByVal strTabella As String, ByVal bTemp As Boolean) As Integer
-      Return CInt(CLD__BASE.Apri(App.DbFile).ExecuteScalar("SELECT IFNULL(MAX(instid), 0) + 1 FROM " & strTabella))
+      Return CInt(CLD__BASE.Apri(App.DbFile).ExecuteScalar("INSERT INTO tblinstid VALUES (@p0, 1) ON CONFLICT (ti_tabella) DO UPDATE SET ti_instid = ti_instid + 1 RETURNING ti_instid", strTabella))
     End Function
 
     Public Sub ResetTblInstId(ByVal strTabella As String, ByVal bTemp As Boolean, ByVal lInstId As Integer)

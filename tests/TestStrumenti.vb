@@ -142,7 +142,8 @@ Public Class TestStrumenti
       oApp.Risposte.Enqueue(oRisposta)
     Next
     Premi(frm.cmdRistampa)
-    CollectionAssert.AreEqual({"1 VITE 1 52"}, Etichette())
+    ' ogni stampa ha la sua istanza: un altro terminale può stare stampando sull'ultima
+    CollectionAssert.AreEqual({"2 VITE 1 52"}, Etichette())
   End Sub
 
   <Test>
