@@ -154,7 +154,8 @@ Public Class TestStrumenti
       oApp.Risposte.Enqueue(oRisposta)
     Next
     Premi(frm.cmdRistampa)
-    CollectionAssert.AreEqual({"1 VITE 1 52"}, Etichette())
+    ' ogni stampa ha la sua istanza: un altro terminale può stare stampando sull'ultima
+    CollectionAssert.AreEqual({"2 VITE 1 52"}, Etichette())
   End Sub
 
   <Test>
@@ -257,6 +258,21 @@ Public Class TestStrumenti
     Dim aRichieste() As String = Registro("programmi.log").Select(Function(s) s.Substring(s.IndexOf(" "c) + 1)).ToArray
     CollectionAssert.AreEqual({"FRMRMGIUB (Giacenza) ditta DEMO: strPar1=A01 strPar2= dPar1=1 bPar1=True",
                                "FRMRMSIUB (Situazione) ditta DEMO: strPar1=A01 strPar2=PANNELLO dPar1=1 bPar1=True"}, aRichieste)
+  End Sub
+
+  <Test>
+  Public Sub FrecceDelleColonneSaltanoLeNascosteESiFermanoAgliEstremi()
+    NuovaRicezione()
+    Premi(frm.cmdMov)
+    Dim dgv As DataGridView = frm.grRicm.Dgv
+    dgv.CurrentCell = dgv("mp_quant", 0)
+    Premi(frm.cmdSxricm)
+    Premi(frm.cmdSxricm)
+    Assert.AreEqual("mp_codart", dgv.CurrentCell.OwningColumn.Name)
+    Dim strUltima As String = dgv.Columns.Cast(Of DataGridViewColumn).Last(Function(c) c.Visible).Name
+    dgv.CurrentCell = dgv(strUltima, 0)
+    Premi(frm.cmdDxricm)
+    Assert.AreEqual(strUltima, dgv.CurrentCell?.OwningColumn.Name)
   End Sub
 
   <Test>
