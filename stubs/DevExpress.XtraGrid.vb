@@ -70,9 +70,11 @@ Namespace DevExpress.XtraGrid
       If CurrentCell IsNot Nothing AndAlso lRiga <> CurrentCell.RowIndex Then
         Dim e As New DataGridViewCellCancelEventArgs(CurrentCell.ColumnIndex, CurrentCell.RowIndex)
         OnRowValidating(e)
-        ' The row is kept: once the tap or key is done with, its cell is the selected one again.
-        If e.Cancel Then BeginInvoke(New MethodInvoker(AddressOf SelezionaCorrente))
-        If e.Cancel Then Return False
+        If e.Cancel Then
+          ' The row is kept: once the tap or key is done with, its cell is the selected one again.
+          BeginInvoke(New MethodInvoker(AddressOf SelezionaCorrente))
+          Return False
+        End If
       End If
       Return MyBase.SetCurrentCellAddressCore(lCol, lRiga, bAncora, bValida, bMouse)
     End Function
