@@ -16,9 +16,9 @@ CREATE TABLE artico (
   ar_descr TEXT,
   ar_unmis TEXT,
   ar_unmis2 TEXT,
-  ar_conver REAL DEFAULT 0,
+  ar_conver DOUBLE DEFAULT 0,
   ar_confez2 TEXT,
-  ar_qtacon2 REAL DEFAULT 0,
+  ar_qtacon2 DOUBLE DEFAULT 0,
   ar_gesfasi TEXT DEFAULT 'N',
   ar_gesubic TEXT DEFAULT 'N',
   ar_geslotti TEXT DEFAULT 'N',
@@ -77,8 +77,8 @@ CREATE TABLE movmag (
   mm_codart TEXT,
   mm_unmis TEXT,
   mm_ump TEXT DEFAULT '',
-  mm_colli REAL DEFAULT 0,
-  mm_quant REAL DEFAULT 0,
+  mm_colli DOUBLE DEFAULT 0,
+  mm_quant DOUBLE DEFAULT 0,
   mm_fase INTEGER DEFAULT 0,
   mm_commeca INTEGER DEFAULT 0,
   mm_tctaglia TEXT DEFAULT '',
@@ -123,10 +123,10 @@ CREATE TABLE movpic (
   mp_codart TEXT,
   mp_unmis TEXT,
   mp_ump TEXT DEFAULT '',
-  mp_colli REAL DEFAULT 0,
-  mp_quant REAL DEFAULT 0,
-  mp_colliriscr REAL DEFAULT 0,
-  mp_quantriscr REAL DEFAULT 0,
+  mp_colli DOUBLE DEFAULT 0,
+  mp_quant DOUBLE DEFAULT 0,
+  mp_colliriscr DOUBLE DEFAULT 0,
+  mp_quantriscr DOUBLE DEFAULT 0,
   mp_flcompl TEXT DEFAULT 'N',
   mp_fase INTEGER DEFAULT 0,
   mp_commeca INTEGER DEFAULT 0,
@@ -170,7 +170,7 @@ CREATE TABLE giacubic (
   gu_fase INTEGER NOT NULL,
   gu_codalflot TEXT NOT NULL,
   gu_commeca INTEGER NOT NULL,
-  gu_quant REAL DEFAULT 0,
+  gu_quant DOUBLE DEFAULT 0,
   PRIMARY KEY (codditt, gu_magaz, gu_ubicaz, gu_codart, gu_fase, gu_codalflot, gu_commeca)
 );
 
@@ -188,7 +188,7 @@ CREATE TABLE ttstmats (
   ts_fase INTEGER,
   ts_tctaglia TEXT,
   ts_unmis TEXT,
-  ts_quant REAL,
+  ts_quant DOUBLE,
   PRIMARY KEY (codditt, instid, ts_riga)
 );
 

@@ -48,6 +48,10 @@ Public Class TestLetture
     Assert.AreEqual(1D, NTSCDec(Salvato("VITE", "mp_colliriscr")))
     Assert.AreEqual(DataRowState.Unchanged, Riga("VITE").RowState)
     Assert.AreEqual(Color.Khaki.ToArgb, Riga("VITE")("backcolor_row"))
+    ' Every digit of the count is kept.
+    Leggi("4000001")
+    Quantita("9,8765432")
+    Assert.AreEqual(9.8765432D, NTSCDec(Salvato("VITE", "mp_quantriscr")))
   End Sub
 
   <Test>
