@@ -194,10 +194,10 @@ Public Class CLERMRICM
             InserisciRiga(dtr)
           Else
             Execute("UPDATE movpic SET mp_idpall = @p3, mp_colliriscr = @p4, mp_quantriscr = @p5, mp_flcompl = @p6, mp_fase = @p7, mp_lotto = @p8, mp_codalflot = @p9," & _
-                    " mp_datscadlot = @p10, mp_matric = @p11, mp_note = @p12, mp_ubicaz = @p13 WHERE codditt = @p0 AND mp_idpick = @p1 AND mp_riga = @p2", _
+                    " mp_datscadlot = @p10, mp_matric = @p11, mp_note = @p12, mp_ubicaz = @p13, mp_commeca = @p14 WHERE codditt = @p0 AND mp_idpick = @p1 AND mp_riga = @p2", _
                     strDittaCorrente, dtr("mp_idpick"), dtr("mp_riga"), NTSCStr(dtr("mp_idpall")), NTSCDec(dtr("mp_colliriscr")), dRiscr, NTSCStr(dtr("mp_flcompl")), _
                     NTSCInt(dtr("mp_fase")), NTSCInt(dtr("mp_lotto")), NTSCStr(dtr("mp_codalflot")), dtr("mp_datscadlot"), NTSCStr(dtr("mp_matric")), _
-                    NTSCStr(dtr("mp_note")), NTSCStr(dtr("mp_ubicaz")))
+                    NTSCStr(dtr("mp_note")), NTSCStr(dtr("mp_ubicaz")), NTSCInt(dtr("mp_commeca")))
           End If
           If bSpezzaDopoRiscontro And dRiscr > 0 And dRiscr < NTSCDec(dtr("mp_quant")) Then lstSpezza.Add(dtr)
           ColoraRiga(dtr)

@@ -205,6 +205,7 @@ Public Class TestLetture
 
   <Test>
   Public Sub GrigliaSbloccataControllaUbicazioneEColli()
+    oDb.Execute("UPDATE movmag SET mm_commeca = 7 WHERE mm_numdoc = 1 AND mm_riga = 1")
     NuovaRicezione()
     SbloccaGriglia()
     Modifica(Riga("PANNELLO"), "mp_ubicaz", "B01")
@@ -214,9 +215,11 @@ Public Class TestLetture
     Assert.AreEqual(" ", Riga("VITE")("mp_ubicaz"))
     Modifica(Riga("VITE"), "mp_colliriscr", "3")
     Assert.AreEqual(3D, NTSCDec(Riga("VITE")("mp_quantriscr")))
+    Modifica(Riga("VITE"), "mp_commeca", "9")
     frm.grvRicm.FocusedRowHandle = 1
     Assert.AreEqual("A01", Salvato("PANNELLO", "mp_ubicaz"))
     Assert.AreEqual(3D, NTSCDec(Salvato("VITE", "mp_quantriscr")))
+    Assert.AreEqual(9, NTSCInt(Salvato("VITE", "mp_commeca")))
   End Sub
 
   <Test>
