@@ -361,6 +361,7 @@ Public Class CLERMRICM
 
       'unità di carico: "8" e lUdC cifre; le sue righe sono ricevute per intero
       If strBarcode Like "8" & New String("#"c, lUdC) Then
+        AggiungiRigheEscluse(dttMov, "mp_idpall", strBarcode)
         dtrRighe = dttMov.Select("mp_idpall = '" & strBarcode & "'", "mp_riga")
         If dtrRighe.Length > 0 Then
           For Each dtr As DataRow In dtrRighe
@@ -393,6 +394,7 @@ Public Class CLERMRICM
       End If
 
       'prima riga aperta dell'articolo
+      AggiungiRigheEscluse(dttMov, "mp_codart", strCodart)
       strFiltro = "mp_codart = '" & strCodart.Replace("'", "''") & "'"
       If strTaglia <> "" Then strFiltro &= " AND mp_tctaglia = '" & strTaglia.Replace("'", "''") & "'"
       dtrRighe = dttMov.Select(strFiltro & " AND mp_flcompl <> 'S'", "mp_riga")
@@ -760,6 +762,13 @@ Public Class CLERMRICM
     Next
     Return strTesto
   End Function
+
+  'le righe della ricezione che il filtro della griglia esclude entrano in griglia quando una lettura le cerca
+  Private Sub AggiungiRigheEscluse(ByVal dttMov As DataTable, ByVal strCampo As String, ByVal strValore As String)
+    For Each dtr As DataRow In LeggiMovpic(lIdPick, "T", 0).Select(strCampo & " = '" & strValore.Replace("'", "''") & "'")
+      If dttMov.Select("mp_riga = " & NTSCInt(dtr("mp_riga"))).Length = 0 Then dttMov.ImportRow(dtr)
+    Next
+  End Sub
 
   Private Function TipiDoc() As String
     Return "'L', 'M', 'N', 'Z'" & IIf(bAncheOrdForn, ", 'O'", "").ToString

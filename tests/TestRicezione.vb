@@ -191,6 +191,14 @@ Public Class TestRicezione
     Assert.AreEqual(Color.LightGreen.ToArgb, Riga("VITE")("backcolor_row"))
     Assert.AreEqual(Color.Khaki.ToArgb, Riga("PANNELLO")("backcolor_row"))
     Assert.AreEqual(Color.White.ToArgb, Riga("LATTE")("backcolor_row"))
+    ' A scan finds its rows also where the filter hides them.
+    frm.cbFiltro.SelectedValue = "S"
+    Application.DoEvents()
+    Leggi("PANNELLO")
+    Quantita("2")
+    Assert.AreEqual(2D, NTSCDec(Valore("SELECT mp_quantriscr FROM movpic WHERE mp_codart = 'PANNELLO'")))
+    Leggi(NTSCStr(Valore("SELECT mp_idpall FROM movpic WHERE mp_codart = 'TELAIO'")))
+    Assert.AreEqual(2D, NTSCDec(Riga("TELAIO")("mp_quantriscr")))
   End Sub
 End Class
 
