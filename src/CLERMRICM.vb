@@ -158,6 +158,11 @@ Public Class CLERMRICM
     Try
       lIdPick = TrovaIdPick(dtrEstremi)
       dttRicm = LeggiMovpic(lIdPick, strFiltro, 0)
+      'la riga di una richiesta ancora aperta resta quella su cui si risponde, riletta anche se il filtro la esclude
+      If dtrCurrent IsNot Nothing AndAlso NTSCInt(dtrCurrent("mp_idpick")) = lIdPick Then
+        AggiungiRigheEscluse(dttRicm, "mp_riga", NTSCStr(dtrCurrent("mp_riga")))
+        dtrCurrent = dttRicm.Select("mp_riga = " & NTSCInt(dtrCurrent("mp_riga")))(0)
+      End If
       dttRicm.TableName = "MOVPIC"
       ds = New DataSet
       ds.Tables.Add(dttRicm)

@@ -121,6 +121,8 @@ Partial Public Class FRMRMRICM
             strFiltro = NTSCStr(cbFiltro.SelectedValue)
             If strFiltro = "" Then strFiltro = "T"
 
+            ' With no prompt open there is no row being answered to carry over.
+            If Not (pnLotto.Visible Or pnMatri.Visible Or pnScad.Visible Or pnFase.Visible Or pnUbic.Visible Or pnQta.Visible Or pnUdCGen.Visible) Then oCleRicm.dtrCurrent = Nothing
             If Not oCleRicm.CaricaRicm(dtrEstremi, strFiltro, dsRicm) Then Return False
 
             ' The grid lets go of the old rows before its source takes the new ones.

@@ -199,6 +199,12 @@ Public Class TestRicezione
     Assert.AreEqual(2D, NTSCDec(Valore("SELECT mp_quantriscr FROM movpic WHERE mp_codart = 'PANNELLO'")))
     Leggi(NTSCStr(Valore("SELECT mp_idpall FROM movpic WHERE mp_codart = 'TELAIO'")))
     Assert.AreEqual(2D, NTSCDec(Riga("TELAIO")("mp_quantriscr")))
+    ' A prompt left open over a filter change answers on the same row.
+    frm.cbFiltro.SelectedValue = "R"
+    Application.DoEvents()
+    frm.cbFase.SelectedValue = 20
+    Premi(frm.cmdFaseok)
+    Assert.AreEqual(20, NTSCInt(Valore("SELECT mp_fase FROM movpic WHERE mp_codart = 'TELAIO'")))
   End Sub
 End Class
 
