@@ -74,6 +74,8 @@ Partial Public Class FRMRMRICM
         Try
             lbQta.BackColor = System.Drawing.Color.Transparent
             If e.KeyCode <> Keys.Enter Then Exit Sub
+            ' Dots are turned into commas, as in Spezza, so a keypad dot is the decimal separator.
+            edQta.Text = edQta.Text.Replace(".", ",")
             ' Zero or negative quantities are ignored and the panel stays open.
             If NTSCDec(edQta.Text) <= 0 Then Exit Sub
 

@@ -52,6 +52,10 @@ Public Class TestLetture
     Leggi("4000001")
     Quantita("9,8765432")
     Assert.AreEqual(9.8765432D, NTSCDec(Salvato("VITE", "mp_quantriscr")))
+    ' The keypad's dot is the decimal separator.
+    Leggi("4000001")
+    Quantita("2.5")
+    Assert.AreEqual(2.5D, NTSCDec(Salvato("VITE", "mp_quantriscr")))
   End Sub
 
   <Test>
