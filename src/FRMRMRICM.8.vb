@@ -252,10 +252,12 @@ Partial Public Class FRMRMRICM
                         If pnLotto.Visible Then
                             If edLotto.Focused = False Then
                                 edLotto.Focus()
-                                ' Here only single-letter keys are typed into the field; any other
+                                ' Here letter and digit keys are typed into the field; any other
                                 ' key goes to the field's handler.
                                 If e.KeyCode.ToString.Length = 1 Then
                                     NTSSendKeys.SendWait(0, e.KeyCode.ToString)
+                                ElseIf e.KeyCode.ToString.Length = 2 AndAlso e.KeyCode.ToString.StartsWith("D") Then
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString.Substring(1))
                                 Else
                                     edLotto_KeyDown(Me, e)
                                 End If
@@ -265,6 +267,8 @@ Partial Public Class FRMRMRICM
                                 edMatri.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
                                     NTSSendKeys.SendWait(0, e.KeyCode.ToString)
+                                ElseIf e.KeyCode.ToString.Length = 2 AndAlso e.KeyCode.ToString.StartsWith("D") Then
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString.Substring(1))
                                 Else
                                     edMatri_KeyDown(Me, e)
                                 End If
@@ -274,6 +278,8 @@ Partial Public Class FRMRMRICM
                                 edScad.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
                                     NTSSendKeys.SendWait(0, e.KeyCode.ToString)
+                                ElseIf e.KeyCode.ToString.Length = 2 AndAlso e.KeyCode.ToString.StartsWith("D") Then
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString.Substring(1))
                                 Else
                                     edScad_KeyDown(Me, e)
                                 End If
@@ -283,6 +289,8 @@ Partial Public Class FRMRMRICM
                                 edUbic.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
                                     NTSSendKeys.SendWait(0, e.KeyCode.ToString)
+                                ElseIf e.KeyCode.ToString.Length = 2 AndAlso e.KeyCode.ToString.StartsWith("D") Then
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString.Substring(1))
                                 Else
                                     edUbic_KeyDown(Me, e)
                                 End If
@@ -292,6 +300,8 @@ Partial Public Class FRMRMRICM
                                 edQta.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
                                     NTSSendKeys.SendWait(0, e.KeyCode.ToString)
+                                ElseIf e.KeyCode.ToString.Length = 2 AndAlso e.KeyCode.ToString.StartsWith("D") Then
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString.Substring(1))
                                 Else
                                     edQta_KeyDown(Me, e)
                                 End If
@@ -303,6 +313,8 @@ Partial Public Class FRMRMRICM
                                 edUdCGen.Focus()
                                 If e.KeyCode.ToString.Length = 1 Then
                                     NTSSendKeys.SendWait(0, e.KeyCode.ToString)
+                                ElseIf e.KeyCode.ToString.Length = 2 AndAlso e.KeyCode.ToString.StartsWith("D") Then
+                                    NTSSendKeys.SendWait(0, e.KeyCode.ToString.Substring(1))
                                 Else
                                     edUdCGen_KeyDown(Me, e)
                                 End If

@@ -266,8 +266,11 @@ Public Class TestLetture
     frm.FRMRMRICM_KeyDown(frm, New KeyEventArgs(Keys.X))
     Assert.AreEqual("X", frm.edLotto.Text)
     frm.grRicm.Dgv.Focus()
+    frm.FRMRMRICM_KeyDown(frm, New KeyEventArgs(Keys.D2))
+    Assert.AreEqual("X2", frm.edLotto.Text)
+    frm.grRicm.Dgv.Focus()
     frm.FRMRMRICM_KeyDown(frm, Invio)
-    Assert.AreEqual("X", Riga("LATTE")("mp_codalflot"))
+    Assert.AreEqual("X2", Riga("LATTE")("mp_codalflot"))
     Assert.IsTrue(frm.pnQta.Visible)
   End Sub
 
