@@ -241,6 +241,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         AddHandler oGrid.Dgv.CurrentCellChanged, AddressOf Dgv_CurrentCellChanged
         AddHandler oGrid.Dgv.RowValidating, AddressOf Dgv_RowValidating
         AddHandler oGrid.Dgv.DataError, Sub(s, e) e.ThrowException = False
+        AddHandler oGrid.Dgv.EditingControlShowing, Sub(s, e) If TypeOf oGrid.Dgv.CurrentCell.Value Is Double OrElse TypeOf oGrid.Dgv.CurrentCell.Value Is Single Then e.Control.Text = CStr(oGrid.Dgv.CurrentCell.Value)
         ApplicaAspetto()
       End Set
     End Property

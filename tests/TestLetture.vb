@@ -214,9 +214,14 @@ Public Class TestLetture
     Assert.AreEqual(" ", Riga("VITE")("mp_ubicaz"))
     Modifica(Riga("VITE"), "mp_colliriscr", "3")
     Assert.AreEqual(3D, NTSCDec(Riga("VITE")("mp_quantriscr")))
+    Modifica(Riga("VITE"), "mp_colliriscr", "1500")
+    ' A count of 1500 corrected to 1600 in the editor's own text: it opens with the plain number.
+    frm.grRicm.Dgv.BeginEdit(True)
+    frm.grRicm.Dgv.EditingControl.Text = frm.grRicm.Dgv.EditingControl.Text.Replace("5", "6")
+    frm.grRicm.Dgv.NotifyCurrentCellDirty(True)
     frm.grvRicm.FocusedRowHandle = 1
     Assert.AreEqual("A01", Salvato("PANNELLO", "mp_ubicaz"))
-    Assert.AreEqual(3D, NTSCDec(Salvato("VITE", "mp_quantriscr")))
+    Assert.AreEqual(1600D, NTSCDec(Salvato("VITE", "mp_quantriscr")))
   End Sub
 
   <Test>
