@@ -171,7 +171,7 @@ Partial Public Class FRMRMRICM
 
     Try
 
-      If grvRicm Is Nothing Then Exit Sub
+      If grvRicm.NTSGetCurrentDataRow Is Nothing Then Exit Sub
 
       lbArticolo.Text = NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_codart")) + " " + NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_tctaglia"))
 
@@ -209,7 +209,7 @@ Partial Public Class FRMRMRICM
 
     Try
 
-      If grvRicm Is Nothing Then Exit Sub
+      If grvRicm.NTSGetCurrentDataRow Is Nothing Then Exit Sub
 
       lbArticolo.Text = NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_codart")) + " " + NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_tctaglia"))
 
@@ -245,7 +245,7 @@ Partial Public Class FRMRMRICM
 
     Try
 
-      If grvRicm Is Nothing Then Exit Sub
+      If grvRicm.NTSGetCurrentDataRow Is Nothing Then Exit Sub
 
       lbArticolo.Text = NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_codart")) + " " + NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_tctaglia"))
 

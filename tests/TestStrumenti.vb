@@ -183,6 +183,12 @@ Public Class TestStrumenti
     Premi(frm.cmdAnnullaInfo)
     Assert.IsTrue(frm.pnRicm.Visible And frm.pnInfo.Visible)
     Assert.IsFalse(frm.pnInformazioni.Visible Or frm.pnMenu.Visible)
+    ' With no row in the grid there is nothing to show, and no error.
+    frm.cbFiltro.SelectedValue = "S"
+    Application.DoEvents()
+    Assert.AreEqual(0, frm.grvRicm.RowCount)
+    Premi(frm.cmdDettArtico)
+    Assert.IsTrue(frm.pnInformazioni.Visible)
   End Sub
 
   <Test>
