@@ -546,7 +546,8 @@ Public Class CLERMRICM
       If Not bTrovato Then Return False
 
       If strGtin <> "" Then
-        dttBc = OpenQuery("SELECT bc_codart FROM barcode WHERE codditt = @p0 AND bc_code IN (@p1, @p2) ORDER BY LENGTH(bc_code) DESC", strDittaCorrente, strGtin, IIf(strGtin.StartsWith("0"), strGtin.Substring(1), strGtin))
+        'il GTIN-14 riempie di zeri a sinistra EAN-13, UPC-A ed EAN-8
+        dttBc = OpenQuery("SELECT bc_codart FROM barcode WHERE codditt = @p0 AND LTRIM(bc_code, '0') = LTRIM(@p1, '0') ORDER BY LENGTH(bc_code) DESC", strDittaCorrente, strGtin)
         If dttBc.Rows.Count > 0 Then strArt = NTSCStr(dttBc.Rows(0)("bc_codart"))
       End If
       Return True

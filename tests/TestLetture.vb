@@ -290,6 +290,10 @@ Public Class TestLetture
     oDb.Execute("INSERT INTO barcode (codditt, bc_code, bc_codart, bc_unmis) VALUES ('DEMO', @p0, 'VITE', 'PZ')", "4006381333931")
     Assert.IsTrue(oCle.TrovaArticoloEAN128("0104006381333931", strArt))
     Assert.AreEqual("VITE", strArt)
+    ' An EAN-8 fills its GTIN-14 with six zeros.
+    oDb.Execute("INSERT INTO barcode (codditt, bc_code, bc_codart, bc_unmis) VALUES ('DEMO', @p0, 'TELAIO', 'PZ')", "40000013")
+    Assert.IsTrue(oCle.TrovaArticoloEAN128("0100000040000013", strArt))
+    Assert.AreEqual("TELAIO", strArt)
     Assert.IsFalse(oCle.TrovaArticoloEAN128("4000001", strArt))
     Assert.IsFalse(oCle.TrovaArticoloEAN128("(99)123", strArt))
   End Sub
