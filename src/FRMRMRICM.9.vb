@@ -456,9 +456,10 @@ Partial Public Class FRMRMRICM
 
             If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 128835872733758612, "Stampo solo la riga selezionata (""SI"") o tutto (""NO"")")) = DialogResult.Yes Then
                 ' The current row's pallet id goes into a DataTable filter, so its single quotes
-                ' are doubled. A blank pallet id selects every row without a pallet. Rows with no
-                ' checked quantity are never printed.
-                drSel = dsRicm.Tables("MOVPIC").Select("mp_quantriscr > 0 AND mp_idpall = '" & NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_idpall")).Replace("'", "''") & "'")
+                ' are doubled. A row with a blank pallet id is selected by its own row number. Rows
+                ' with no checked quantity are never printed.
+                drSel = dsRicm.Tables("MOVPIC").Select("mp_quantriscr > 0 AND mp_idpall = '" & NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_idpall")).Replace("'", "''") & "'" & _
+                                                       NTSCStr(IIf(NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_idpall")).Trim = "", " AND mp_riga = " & NTSCInt(grvRicm.NTSGetCurrentDataRow()("mp_riga")), "")))
             Else
                 drSel = dsRicm.Tables("MOVPIC").Select("mp_quantriscr > 0")
             End If

@@ -329,6 +329,17 @@ Public Class TestStrumentiGeneriche
   End Sub
 
   <Test>
+  Public Sub StampaDellaRigaSceltaSenzaUdCNonPrendeLeAltreRigheSenzaUdC()
+    NuovaRicezione()
+    Riga("VITE")("mp_quantriscr") = 3
+    Focalizza(5)
+    Premi(frm.cmdInfo)
+    oApp.Risposte.Enqueue(DialogResult.Yes)
+    Premi(frm.cmdRistampa)
+    Assert.AreEqual("ERR Non c'è nulla da stampare", oApp.Ultimo)
+  End Sub
+
+  <Test>
   Public Sub EsistenzaPerUbicazioneContaLeRicezioniInCorso()
     Giacenza(1, "", "VITE", "", 0, 7)
     NuovaRicezione(1001, 2)
