@@ -310,7 +310,9 @@ Partial Public Class FRMRMRICM
     Public Overridable Sub PannelloVisibile(ByVal strPannello As String)
         Try
             ' Every panel is hidden and disabled first so that only the requested one is active.
-            ' pnMenu and pnInfo are not part of this reset.
+            ' pnMenu and pnInfo are not part of this reset. A prompt hidden here is cancelled as its
+            ' own cancel button does, so its row is not saved half answered.
+            If pnUbic.Visible Or pnLotto.Visible Or pnScad.Visible Or pnMatri.Visible Or pnFase.Visible Then dsRicm.Tables("MOVPIC").RejectChanges()
             pnInizio.Visible = False
             pnInizio.Enabled = False
             pnForn.Visible = False

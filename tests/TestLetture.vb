@@ -253,6 +253,14 @@ Public Class TestLetture
     Premi(frm.cmdLotto)
     Assert.AreEqual(3D, NTSCDec(Salvato("PANNELLO", "mp_quantriscr")))
     Assert.AreEqual(0D, NTSCDec(Salvato("LATTE", "mp_quantriscr")))
+    ' Leaving the prompt for the article detail cancels it the same way.
+    Leggi("812300001")
+    Premi(frm.cmdInfo)
+    Premi(frm.cmdDettArtico)
+    Premi(frm.cmdAnnullaInfo)
+    Leggi("VITE")
+    Quantita("1")
+    Assert.AreEqual(0D, NTSCDec(Salvato("LATTE", "mp_quantriscr")))
   End Sub
 
   <Test>
