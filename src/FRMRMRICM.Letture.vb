@@ -10,31 +10,30 @@ Partial Public Class FRMRMRICM
 #Region "Eventi"
     'Conferma documento UdC
     Public Overridable Sub cmdConfermaUdC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdConfermaUdC.Click
-        ' This local table shadows the field of the same name; every "Me.dttEstremiTmp" below
-        ' reads the row found by the delivery-unit scan, while the unqualified name is the new
-        ' tm_* row.
-        Dim dttEstremiTmp As New DataTable
+        ' The document's keys under tm_* names, rebuilt from the row the load-unit scan found in
+        ' dttEstremiTmp.
+        Dim dttEstremi As New DataTable
         Try
             ' The label still holds the placeholder text when the last scan found nothing, so
             ' confirming is ignored.
             If lbEstremiTmp.Text = strNessunDocSelMess Then Exit Sub
 
-            dttEstremiTmp.Columns.Add("tm_anno")
-            dttEstremiTmp.Columns.Add("tm_numdoc")
-            dttEstremiTmp.Columns.Add("tm_datdoc")
-            dttEstremiTmp.Columns.Add("tm_serie")
-            dttEstremiTmp.Columns.Add("tm_tipork")
-            dttEstremiTmp.Rows.Add()
+            dttEstremi.Columns.Add("tm_anno")
+            dttEstremi.Columns.Add("tm_numdoc")
+            dttEstremi.Columns.Add("tm_datdoc")
+            dttEstremi.Columns.Add("tm_serie")
+            dttEstremi.Columns.Add("tm_tipork")
+            dttEstremi.Rows.Add()
             ' The lookup row stores the document keys in mp_mx* columns; they are copied under
             ' tm_* names, except tm_datdoc, which already has that name.
-            dttEstremiTmp.Rows(0).Item("tm_anno") = Me.dttEstremiTmp.Rows(0).Item("mp_mxanno")
-            dttEstremiTmp.Rows(0).Item("tm_numdoc") = Me.dttEstremiTmp.Rows(0).Item("mp_mxnumdoc")
-            dttEstremiTmp.Rows(0).Item("tm_serie") = Me.dttEstremiTmp.Rows(0).Item("mp_mxserie")
-            dttEstremiTmp.Rows(0).Item("tm_datdoc") = Me.dttEstremiTmp.Rows(0).Item("tm_datdoc")
-            dttEstremiTmp.Rows(0).Item("tm_tipork") = Me.dttEstremiTmp.Rows(0).Item("mp_mxtipork")
+            dttEstremi.Rows(0).Item("tm_anno") = Me.dttEstremiTmp.Rows(0).Item("mp_mxanno")
+            dttEstremi.Rows(0).Item("tm_numdoc") = Me.dttEstremiTmp.Rows(0).Item("mp_mxnumdoc")
+            dttEstremi.Rows(0).Item("tm_serie") = Me.dttEstremiTmp.Rows(0).Item("mp_mxserie")
+            dttEstremi.Rows(0).Item("tm_datdoc") = Me.dttEstremiTmp.Rows(0).Item("tm_datdoc")
+            dttEstremi.Rows(0).Item("tm_tipork") = Me.dttEstremiTmp.Rows(0).Item("mp_mxtipork")
 
             ' dtrEstremi keeps this rebuilt row; cmdConfrisc_Click later passes it to Completa.
-            dtrEstremi = dttEstremiTmp.Rows(0)
+            dtrEstremi = dttEstremi.Rows(0)
 
             ' "E" starts a new receipt and "P" reopens one in progress; any other state leaves the
             ' panel unchanged.
@@ -70,7 +69,7 @@ Partial Public Class FRMRMRICM
     Public Overridable Sub edBarcodeUdc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles edBarcodeUdc.KeyDown
         Dim strRagioneSoc As String = ""
 
-        Dim strPAO1 As String, strAS0100 As String, strAS0101 As String, strPAO2 As String, strAS5627 As String, strAS5628 As String, strPAO3 As String, strAS0139 As String, strAS5629 As String, strAS5630 As String
+        Dim strIniziaOrdine As String, strIniziaDoc As String, strApriDoc As String, strApriOrdine As String, strDocRicevuto As String, strRiferimento As String, strOrdineN As String, strDelOrdine As String, strDocumentoN As String, strDelDoc As String
 
         Try
             If e.KeyCode = Keys.Enter Then
@@ -104,22 +103,22 @@ Partial Public Class FRMRMRICM
                         ' prompt shows the order number and tm_datpar; otherwise it shows the
                         ' document number and tm_datdoc.
                         If NTSCInt(.Item("tm_numpar")) <> 0 Then
-                            strPAO1 = oApp.Tr(Me, 129122486049475059, "Iniziare la ricezione per ")
-                            strPAO2 = oApp.Tr(Me, 129122486186679241, "Aprire ")
-                            strPAO3 = oApp.Tr(Me, 129122486377483690, "l'ordine n° ")
-                            strAS0139 = oApp.Tr(Me, 129122486467182096, "del |" & NTSCDate(.Item("tm_datpar")).ToShortDateString & "|" & vbCrLf & "di |" & strRagioneSoc & "|?")
-                            strAS5627 = oApp.Tr(Me, 129122486552973777, "(dal doc. ricevuto: |" & NTSCStr(.Item("mp_mxnumdoc")) & "|)")
-                            strAS5628 = oApp.Tr(Me, 130421167818477291, "(Rif. |" & NTSCStr(.Item("tm_riferim")) & "|)")
+                            strIniziaOrdine = oApp.Tr(Me, 129122486049475059, "Iniziare la ricezione per ")
+                            strApriOrdine = oApp.Tr(Me, 129122486186679241, "Aprire ")
+                            strOrdineN = oApp.Tr(Me, 129122486377483690, "l'ordine n° ")
+                            strDelOrdine = oApp.Tr(Me, 129122486467182096, "del |" & NTSCDate(.Item("tm_datpar")).ToShortDateString & "|" & vbCrLf & "di |" & strRagioneSoc & "|?")
+                            strDocRicevuto = oApp.Tr(Me, 129122486552973777, "(dal doc. ricevuto: |" & NTSCStr(.Item("mp_mxnumdoc")) & "|)")
+                            strRiferimento = oApp.Tr(Me, 130421167818477291, "(Rif. |" & NTSCStr(.Item("tm_riferim")) & "|)")
                             ' The suffix is added only when non-blank, e.g. order 125 with
                             ' tm_alfpar "A" shows "125 / A"; the reference line is added only when
                             ' tm_riferim is not empty.
-                            Me.lbEstremiTmp.Text = NTSCStr(IIf(NTSCStr(.Item("tm_vistato")) = "E", strPAO1, strPAO2)) & vbCrLf & strPAO3 & NTSCInt(.Item("tm_numpar")) & NTSCStr(IIf(NTSCStr(.Item("tm_alfpar")).Trim <> "", " / " & NTSCStr(.Item("tm_alfpar")), "")) & vbCrLf & strAS0139 & vbCrLf & strAS5627 & vbCrLf & NTSCStr(IIf(NTSCStr(.Item("tm_riferim")) <> "", strAS5628, ""))
+                            Me.lbEstremiTmp.Text = NTSCStr(IIf(NTSCStr(.Item("tm_vistato")) = "E", strIniziaOrdine, strApriOrdine)) & vbCrLf & strOrdineN & NTSCInt(.Item("tm_numpar")) & NTSCStr(IIf(NTSCStr(.Item("tm_alfpar")).Trim <> "", " / " & NTSCStr(.Item("tm_alfpar")), "")) & vbCrLf & strDelOrdine & vbCrLf & strDocRicevuto & vbCrLf & NTSCStr(IIf(NTSCStr(.Item("tm_riferim")) <> "", strRiferimento, ""))
                         Else
-                            strAS0100 = oApp.Tr(Me, 129122487699988237, "Iniziare la ricezione del ")
-                            strAS0101 = oApp.Tr(Me, 129122487713739909, "Aprire il ")
-                            strAS5629 = oApp.Tr(Me, 129122487677641770, "documento n° ")
-                            strAS5630 = oApp.Tr(Me, 129122487688893138, "del |" & NTSCDate(.Item("tm_datdoc")).ToShortDateString & "|" & vbCrLf & "di |" & strRagioneSoc & "|?")
-                            Me.lbEstremiTmp.Text = NTSCStr(IIf(NTSCStr(.Item("tm_vistato")) = "E", strAS0100, strAS0101)) & vbCrLf & strAS5629 & NTSCInt(.Item("mp_mxnumdoc")) & NTSCStr(IIf(NTSCStr(.Item("mp_mxserie")).Trim <> "", " / " & NTSCStr(.Item("mp_mxserie")), "")) & vbCrLf & strAS5630 & vbCrLf
+                            strIniziaDoc = oApp.Tr(Me, 129122487699988237, "Iniziare la ricezione del ")
+                            strApriDoc = oApp.Tr(Me, 129122487713739909, "Aprire il ")
+                            strDocumentoN = oApp.Tr(Me, 129122487677641770, "documento n° ")
+                            strDelDoc = oApp.Tr(Me, 129122487688893138, "del |" & NTSCDate(.Item("tm_datdoc")).ToShortDateString & "|" & vbCrLf & "di |" & strRagioneSoc & "|?")
+                            Me.lbEstremiTmp.Text = NTSCStr(IIf(NTSCStr(.Item("tm_vistato")) = "E", strIniziaDoc, strApriDoc)) & vbCrLf & strDocumentoN & NTSCInt(.Item("mp_mxnumdoc")) & NTSCStr(IIf(NTSCStr(.Item("mp_mxserie")).Trim <> "", " / " & NTSCStr(.Item("mp_mxserie")), "")) & vbCrLf & strDelDoc & vbCrLf
                         End If
                     End With
                     Me.edBarcodeUdc.Text = ""
