@@ -33,62 +33,62 @@ Partial Public Class FRMRMRICM
   End Sub
 
   Public Overridable Sub cmdMembc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMembc.Click
-    Dim mp_codart As String = ""
-    Dim bc_codart As String = ""
-    Dim mp_tctaglia As String = "0"
+    Dim strBarcode As String = ""
+    Dim strCodart As String = ""
+    Dim strFase As String = "0"
     Dim dtbArt As New DataTable
-    Dim mp_codalflot As String = ""
+    Dim strUnmis As String = ""
 
     Try
 
-      mp_codart = oApp.InputBoxNew(oApp.Tr(Me, 128806478243437500, "Inserire il barcode"), "")
+      strBarcode = oApp.InputBoxNew(oApp.Tr(Me, 128806478243437500, "Inserire il barcode"), "")
 
-      If mp_codart = "" Then
+      If strBarcode = "" Then
         oApp.MsgBoxErr(oApp.Tr(Me, 128807153347967889, "Operazione annullata"))
         Exit Sub
       End If
 
       'verifico che il barcode non sia già memorizzato
-      If oMenu.ValCodiceDb(mp_codart, DittaCorrente, "BARCODE", "S", bc_codart, Nothing, "", "", "") = True Then
-        oApp.MsgBoxErr(oApp.Tr(Me, 128806492679531250, "Barcode già assegnato all'articolo '|" + CStrSQL(bc_codart) + "|'"))
+      If oMenu.ValCodiceDb(strBarcode, DittaCorrente, "BARCODE", "S", strCodart, Nothing, "", "", "") = True Then
+        oApp.MsgBoxErr(oApp.Tr(Me, 128806492679531250, "Barcode già assegnato all'articolo '|" + CStrSQL(strCodart) + "|'"))
         Exit Sub
       End If
 
-      bc_codart = oApp.InputBoxNew(oApp.Tr(Me, 128807146454374139, "Inserire il codice articolo"), "")
-      If bc_codart = "" Then
+      strCodart = oApp.InputBoxNew(oApp.Tr(Me, 128807146454374139, "Inserire il codice articolo"), "")
+      If strCodart = "" Then
         oApp.MsgBoxErr(oApp.Tr(Me, 128807152855936639, "Operazione annullata"))
         Exit Sub
       End If
 
-      If oMenu.ValCodiceDb(bc_codart, DittaCorrente, "ARTICO", "S", "", dtbArt, "", "", "") = False Then
+      If oMenu.ValCodiceDb(strCodart, DittaCorrente, "ARTICO", "S", "", dtbArt, "", "", "") = False Then
         oApp.MsgBoxErr(oApp.Tr(Me, 128806527761250000, "Codice articolo inesistente"))
         Exit Sub
       End If
 
       With dtbArt.Rows(0)
         If NTSCStr(.Item("ar_gesfasi")) = "S" Then
-          mp_tctaglia = oApp.InputBoxNew(oApp.Tr(Me, 128807146525467889, "Indicare il numero della fase"), "0")
-          If Not IsNumeric(mp_tctaglia) Then
+          strFase = oApp.InputBoxNew(oApp.Tr(Me, 128807146525467889, "Indicare il numero della fase"), "0")
+          If Not IsNumeric(strFase) Then
             oApp.MsgBoxErr(oApp.Tr(Me, 128806529419843750, "Numero non valido"))
             Exit Sub
           End If
         End If
 
-        mp_codalflot = oApp.InputBoxNew(oApp.Tr(Me, 128807146376874139, "Specificare l'unità di misura (possibili scelte: |" + NTSCStr(.Item("ar_unmis")) + NTSCStr(IIf(NTSCStr(.Item("ar_unmis2")) <> "", ", " + NTSCStr(.Item("ar_unmis2")), "")) + NTSCStr(IIf(NTSCStr(.Item("ar_confez2")) <> "", ", " + NTSCStr(.Item("ar_confez2")), "")) + "|)"), NTSCStr(.Item("ar_unmis")))
+        strUnmis = oApp.InputBoxNew(oApp.Tr(Me, 128807146376874139, "Specificare l'unità di misura (possibili scelte: |" + NTSCStr(.Item("ar_unmis")) + NTSCStr(IIf(NTSCStr(.Item("ar_unmis2")) <> "", ", " + NTSCStr(.Item("ar_unmis2")), "")) + NTSCStr(IIf(NTSCStr(.Item("ar_confez2")) <> "", ", " + NTSCStr(.Item("ar_confez2")), "")) + "|)"), NTSCStr(.Item("ar_unmis")))
 
-        If mp_codalflot = "" Then
+        If strUnmis = "" Then
           oApp.MsgBoxErr(oApp.Tr(Me, 128807152574842889, "Operazione annullata"))
           Exit Sub
         End If
 
-        If mp_codalflot <> NTSCStr(.Item("ar_unmis")) And mp_codalflot <> NTSCStr(.Item("ar_unmis2")) And mp_codalflot <> NTSCStr(.Item("ar_confez2")) Then
+        If strUnmis <> NTSCStr(.Item("ar_unmis")) And strUnmis <> NTSCStr(.Item("ar_unmis2")) And strUnmis <> NTSCStr(.Item("ar_confez2")) Then
           oApp.MsgBoxErr(oApp.Tr(Me, 128807152039217889, "L'unità di misura specificata non è associata all'articolo"))
           Exit Sub
         End If
 
       End With
 
-      If oCleRicm.MemorizzaBC(mp_codart, bc_codart, mp_codalflot, NTSCInt(mp_tctaglia)) = False Then
+      If oCleRicm.MemorizzaBC(strBarcode, strCodart, strUnmis, NTSCInt(strFase)) = False Then
         Exit Sub
       End If
 
