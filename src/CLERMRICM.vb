@@ -662,7 +662,7 @@ Public Class CLERMRICM
     End Try
   End Function
 
-  Public Overridable Function InserisciTTSTMATS(ByVal lInst As Integer, ByVal lIdx As Integer, ByVal drSel() As DataRow) As Boolean
+  Public Overridable Function InserisciTTSTMATS(ByVal lInst As Integer, ByVal lTipoEtichette As Integer, ByVal drSel() As DataRow) As Boolean
     Dim lRiga As Integer = 0
     Dim lEtichette As Integer
     Dim dQtaEt As Decimal
@@ -670,7 +670,7 @@ Public Class CLERMRICM
       BeginTrans()
       For Each dtr As DataRow In drSel
         'una etichetta a collo (0) o a unità di quantità (1)
-        If lIdx = 0 Then
+        If lTipoEtichette = 0 Then
           lEtichette = CInt(Math.Ceiling(NTSCDec(dtr("mp_colliriscr"))))
           dQtaEt = If(lEtichette > 0, NTSCDec(dtr("mp_quantriscr")) / lEtichette, 0)
         Else

@@ -273,21 +273,21 @@ Partial Public Class FRMRMRICM
         Try
 
             ' An empty answer leaves the row unchanged without any message.
-            Dim strColli As String = oApp.InputBoxNew(oApp.Tr(Me, 128806287718197991, "Quantità da assegnare alla nuova riga (deve essere minore di |" & NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_quant")) & "|)"), "N", False)
-            If strColli.Trim = "" Then
+            Dim strQta As String = oApp.InputBoxNew(oApp.Tr(Me, 128806287718197991, "Quantità da assegnare alla nuova riga (deve essere minore di |" & NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_quant")) & "|)"), "N", False)
+            If strQta.Trim = "" Then
                 Exit Sub
             End If
             ' Dots are turned into commas before the value is checked, so a value typed with a dot
             ' reaches IsNumeric and NTSCDec with a comma as the separator.
-            strColli = strColli.Replace(".", ",")
-            If Not IsNumeric(strColli) Or NTSCDec(strColli) <= 0 Then
+            strQta = strQta.Replace(".", ",")
+            If Not IsNumeric(strQta) Or NTSCDec(strQta) <= 0 Then
                 oApp.MsgBoxErr(oApp.Tr(Me, 128806289038197991, "Non è stato inserito un numero valido"))
                 Exit Sub
             End If
             ' The new row must take strictly less than the current mp_quant. With mp_quant 10,
             ' entering 10 or 12 is refused and 4 is accepted. Zero and negatives are already
             ' refused above.
-            If NTSCDec(strColli) >= NTSCDec(grvRicm.NTSGetCurrentDataRow()("mp_quant")) Then
+            If NTSCDec(strQta) >= NTSCDec(grvRicm.NTSGetCurrentDataRow()("mp_quant")) Then
                 oApp.MsgBoxErr(oApp.Tr(Me, 128806299447853484, "La quantità specificata è superiore o uguale a quella attualmente riscontrata"))
                 Exit Sub
             End If
@@ -295,9 +295,9 @@ Partial Public Class FRMRMRICM
             ' A row with a pallet id is split through its pallet. A row without one is split by
             ' its pick id and row number.
             If NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_idpall")).Trim <> "" Then
-                If Not oCleRicm.Spezza(NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_idpall")), NTSCDec(strColli), dtrEstremi, dsRicm) Then Exit Sub
+                If Not oCleRicm.Spezza(NTSCStr(grvRicm.NTSGetCurrentDataRow()("mp_idpall")), NTSCDec(strQta), dtrEstremi, dsRicm) Then Exit Sub
             Else
-                If Not oCleRicm.SpezzaDaRiga(NTSCInt(grvRicm.NTSGetCurrentDataRow()("mp_idpick")), NTSCInt(grvRicm.NTSGetCurrentDataRow()("mp_riga")), NTSCDec(strColli), dtrEstremi, dsRicm) Then Exit Sub
+                If Not oCleRicm.SpezzaDaRiga(NTSCInt(grvRicm.NTSGetCurrentDataRow()("mp_idpick")), NTSCInt(grvRicm.NTSGetCurrentDataRow()("mp_riga")), NTSCDec(strQta), dtrEstremi, dsRicm) Then Exit Sub
             End If
 
 
@@ -438,7 +438,7 @@ Partial Public Class FRMRMRICM
         Dim RepRet As Object
         Dim IndPrinter As Integer
         Dim lInst As Integer
-        Dim lPrinterIdx As Integer
+        Dim lTipoEtichette As Integer
         Dim drSel() As DataRow
         Try
 
@@ -471,12 +471,12 @@ Partial Public Class FRMRMRICM
             ' The index passed to InserisciTTSTMATS is 0 for one label per package and 1 for
             ' labels by quantity.
             If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 128835875307229052, "Stampo tante etichette quanto indicato nei colli (""SI"") o quantità (""NO"")")) = DialogResult.Yes Then
-                lPrinterIdx = 0
+                lTipoEtichette = 0
             Else
-                lPrinterIdx = 1
+                lTipoEtichette = 1
             End If
 
-            If Not oCleRicm.InserisciTTSTMATS(lInst, lPrinterIdx, drSel) Then
+            If Not oCleRicm.InserisciTTSTMATS(lInst, lTipoEtichette, drSel) Then
                 Exit Sub
             End If
 
