@@ -104,13 +104,10 @@ Partial Public Class FRMRMRICM
   Public Overridable Sub cmdStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStampa.Click
     Dim objVetRpt As Object
     Dim intCiclo As Integer
-    Dim intRet As Integer
     Dim strFormula As String
 
     Try
 
-      intRet = 0
-      strFormula = ""
       strFormula = "{movpic.codditt} = '" + DittaCorrente + "' AND {movpic.mp_mxanno} = " + CStr(NTSCInt(dtrEstremi.Item("tm_anno"))) + " AND {movpic.mp_mxtipork} = '" + NTSCStr(dtrEstremi.Item("tm_tipork")) + "' AND {movpic.mp_mxserie} = '" + NTSCStr(dtrEstremi.Item("tm_serie")) + "' AND {movpic.mp_mxnumdoc} = " + CStr(NTSCInt(dtrEstremi.Item("tm_numdoc")))
 
       oMenu.ReportUseLastPrinter = True
@@ -118,8 +115,8 @@ Partial Public Class FRMRMRICM
       objVetRpt = oMenu.ReportPEInit(oApp.Ditta, Me, "BNRMRICM", "Reports1", " ", 0, 1, "BSRMRICM.RPT", False, "Riscontro", False)
       If objVetRpt Is Nothing Then Exit Sub
       For intCiclo = LBound(objVetRpt, 2) To UBound(objVetRpt, 2)
-        intRet = oMenu.PESetSelectionFormula(NTSCInt(objVetRpt(0, intCiclo)), CrpeResolveFormula(Me, NTSCStr(objVetRpt(2, intCiclo)), strFormula))
-        intRet = oMenu.ReportPEVai(NTSCInt(objVetRpt(0, intCiclo)))
+        oMenu.PESetSelectionFormula(NTSCInt(objVetRpt(0, intCiclo)), CrpeResolveFormula(Me, NTSCStr(objVetRpt(2, intCiclo)), strFormula))
+        oMenu.ReportPEVai(NTSCInt(objVetRpt(0, intCiclo)))
       Next
 
       oMenu.ReportSetprinter = True

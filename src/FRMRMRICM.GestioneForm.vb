@@ -90,7 +90,7 @@ Partial Public Class FRMRMRICM
             mp_idpall.Enabled = oCleRicm.bGeneriche
 
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -182,7 +182,7 @@ Partial Public Class FRMRMRICM
             pnUbic.Size = pnBC.Size
 
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -198,7 +198,7 @@ Partial Public Class FRMRMRICM
             oMenu.SaveSettingBus("BSRMRICM", "RECENT", ".", "AutoDimCol", CStr(IIf(ckBestfit.Checked, "-1", "0")), " ", "NS.", "...", "...")
             oMenu.SaveSettingBus("BSRMRICM", "RECENT", ".", "ChiediUbic", CStr(IIf(ckUbic.Checked, "-1", "0")), " ", "NS.", "...", "...")
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -338,7 +338,7 @@ Partial Public Class FRMRMRICM
             End If
 
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -348,7 +348,7 @@ Partial Public Class FRMRMRICM
         Try
             Call PannelloVisibile("forn")
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -360,7 +360,7 @@ Partial Public Class FRMRMRICM
             PannelloVisibile("apri")
 
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -371,7 +371,7 @@ Partial Public Class FRMRMRICM
             lbEstremiTmp.Text = strNessunDocSelMess
             Call PannelloVisibile("budc")
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -379,7 +379,7 @@ Partial Public Class FRMRMRICM
         Try
             Me.Close()
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -458,7 +458,7 @@ Partial Public Class FRMRMRICM
             ' Runs in both branches, so the search box is always empty afterwards.
             edForn.Text = ""
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -468,7 +468,7 @@ Partial Public Class FRMRMRICM
                 grvDocu.MovePrev()
             End If
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -478,7 +478,7 @@ Partial Public Class FRMRMRICM
                 grvDocu.MoveNext()
             End If
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -488,7 +488,7 @@ Partial Public Class FRMRMRICM
             Call PannelloVisibile("iniz")
 
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -526,7 +526,7 @@ Partial Public Class FRMRMRICM
             If ApriEColoraRicm() = False Then Exit Sub
 
         Catch ex As System.Exception
-            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 

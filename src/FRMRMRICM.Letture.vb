@@ -51,7 +51,7 @@ Partial Public Class FRMRMRICM
             PannelloVisibile("ricm")
 
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -61,7 +61,7 @@ Partial Public Class FRMRMRICM
             'Cancello il contenuto della TextBox
             Me.edBarcodeUdc.Text = ""
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -127,7 +127,7 @@ Partial Public Class FRMRMRICM
             End If
 
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -137,14 +137,12 @@ Partial Public Class FRMRMRICM
             ' Focus always returns to this box, so the next scan cannot land in another control.
             Me.edBarcodeUdc.Focus()
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
     'Barcode: richiamo il controllo
     Public Overridable Sub edBarcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles edBarcode.KeyDown
-        Dim dtt As New DataTable
-
         Try
             ' Any red error mark from the previous failed scan is cleared as soon as a new key
             ' arrives.
@@ -182,7 +180,7 @@ Partial Public Class FRMRMRICM
             End If
 
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
     Public Overridable Sub edBarcode_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edBarcode.Validated
@@ -192,7 +190,7 @@ Partial Public Class FRMRMRICM
                 Me.edBarcode_KeyDown(Me.edBarcode, New System.Windows.Forms.KeyEventArgs(Keys.Enter))
             End If
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -209,7 +207,7 @@ Partial Public Class FRMRMRICM
                 bRicmErrore = False
             End If
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -292,7 +290,7 @@ Partial Public Class FRMRMRICM
             Me.pnLotto.Enabled = False
 
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
     'Lotto: tasto annulla
@@ -303,7 +301,7 @@ Partial Public Class FRMRMRICM
             Me.pnLotto.Visible = False
             Me.pnLotto.Enabled = False
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
 
     End Sub
@@ -325,7 +323,7 @@ Partial Public Class FRMRMRICM
                 End If
             End If
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
     'Matricola: tasto annulla
@@ -335,7 +333,7 @@ Partial Public Class FRMRMRICM
             Me.pnMatri.Visible = False
             Me.pnMatri.Enabled = False
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -351,7 +349,7 @@ Partial Public Class FRMRMRICM
                 Me.pnScad.Enabled = False
             End If
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
     'Scadenza: tasto annulla
@@ -361,7 +359,7 @@ Partial Public Class FRMRMRICM
             Me.pnScad.Visible = False
             Me.pnScad.Enabled = False
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -374,7 +372,7 @@ Partial Public Class FRMRMRICM
             Me.pnFase.Visible = False
             Me.pnFase.Enabled = False
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
     'Fase: tasto annulla
@@ -384,7 +382,7 @@ Partial Public Class FRMRMRICM
             Me.pnFase.Visible = False
             Me.pnFase.Enabled = False
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -393,7 +391,7 @@ Partial Public Class FRMRMRICM
         Try
             PannelloVisibile("ricm")
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -417,7 +415,7 @@ Partial Public Class FRMRMRICM
             If Not oCleRicm.Completa(dtrEstremi) Then Exit Sub
             PannelloVisibile("iniz")
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -428,7 +426,7 @@ Partial Public Class FRMRMRICM
             If Me.grvRisc.DataSource Is Nothing Then Exit Sub
             Me.grvRisc.MovePrev()
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
     'Griglia riscontro: tasto Giù
@@ -437,7 +435,7 @@ Partial Public Class FRMRMRICM
             If Me.grvRisc.DataSource Is Nothing Then Exit Sub
             Me.grvRisc.MoveNext()
         Catch ex As Exception
-            Dim strRetErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 

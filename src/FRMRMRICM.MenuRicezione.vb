@@ -26,7 +26,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -45,7 +45,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -58,7 +58,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -71,7 +71,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -84,7 +84,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -97,7 +97,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -114,7 +114,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -130,7 +130,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -146,7 +146,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -159,7 +159,7 @@ Partial Public Class FRMRMRICM
             pnInfo.Enabled = True
             pnInfo.Visible = True
         Catch ex1 As Exception
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -191,7 +191,7 @@ Partial Public Class FRMRMRICM
             PannelloVisibile("opzi")
             Salva()
         Catch ex1 As Exception
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -219,7 +219,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -246,7 +246,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -262,7 +262,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -309,7 +309,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -325,7 +325,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -351,7 +351,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -397,7 +397,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -415,7 +415,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -428,12 +428,11 @@ Partial Public Class FRMRMRICM
             pnInfo.Visible = False
             pnInfo.Enabled = False
         Catch ex1 As Exception
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
     Public Overridable Sub cmdRistampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRistampa.Click
-        Dim lResult As Integer = 0
         Dim strFrmSelect As String = ""
         Dim RepRet As Object
         Dim IndPrinter As Integer
@@ -497,8 +496,8 @@ Partial Public Class FRMRMRICM
             ' RepRet is two-dimensional. Each entry along the second dimension is one printer job,
             ' with its handle at index 0 and its base selection formula at index 2.
             For IndPrinter = LBound(RepRet, 2) To UBound(RepRet, 2)
-                lResult = oMenu.PESetSelectionFormula(NTSCInt(CType(RepRet, Array).GetValue(0, IndPrinter)), CrpeResolveFormula(Me, CType(RepRet, Array).GetValue(2, IndPrinter), strFrmSelect))
-                lResult = oMenu.ReportPEVai(NTSCInt(CType(RepRet, Array).GetValue(0, IndPrinter)))
+                oMenu.PESetSelectionFormula(NTSCInt(CType(RepRet, Array).GetValue(0, IndPrinter)), CrpeResolveFormula(Me, CType(RepRet, Array).GetValue(2, IndPrinter), strFrmSelect))
+                oMenu.ReportPEVai(NTSCInt(CType(RepRet, Array).GetValue(0, IndPrinter)))
             Next
             ' The printer flags changed before ReportPEInit are set back here once every job has
             ' been sent.
@@ -512,7 +511,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -520,7 +519,6 @@ Partial Public Class FRMRMRICM
 
     Public Overridable Sub cmdStampaUdC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdStampaUdC.Click
 
-        Dim lResult As Integer = 0
         Dim strFrmSelect As String = ""
         Dim RepRet As Object
         Dim IndPrinter As Integer
@@ -541,15 +539,15 @@ Partial Public Class FRMRMRICM
 
             If RepRet Is Nothing Then Exit Sub
             For IndPrinter = LBound(RepRet, 2) To UBound(RepRet, 2)
-                lResult = oMenu.PESetSelectionFormula(NTSCInt(CType(RepRet, Array).GetValue(0, IndPrinter)), CrpeResolveFormula(Me, NTSCStr(CType(RepRet, Array).GetValue(2, IndPrinter)), strFrmSelect))
-                lResult = oMenu.ReportPEVai(NTSCInt(CType(RepRet, Array).GetValue(0, IndPrinter)))
+                oMenu.PESetSelectionFormula(NTSCInt(CType(RepRet, Array).GetValue(0, IndPrinter)), CrpeResolveFormula(Me, NTSCStr(CType(RepRet, Array).GetValue(2, IndPrinter)), strFrmSelect))
+                oMenu.ReportPEVai(NTSCInt(CType(RepRet, Array).GetValue(0, IndPrinter)))
             Next
             oMenu.ReportSetprinter = True
             oMenu.ReportUseLastPrinter = False
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -580,7 +578,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -593,7 +591,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -616,7 +614,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -639,7 +637,7 @@ Partial Public Class FRMRMRICM
 
         Catch ex1 As Exception
 
-            Dim strResult As String = CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            CLN__STD.GestError(ex1, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 

@@ -39,7 +39,7 @@ Partial Public Class FRMRMRICM
             ' receiving panel.
             AddHandler pnFiltro.VisibleChanged, Sub() pnFiltro.BringToFront()
         Catch ex As Exception
-            Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -58,7 +58,7 @@ Partial Public Class FRMRMRICM
                 ctrl.Font = New System.Drawing.Font(ctrl.Font.FontFamily, ctrl.Font.Size * 1.5F, FontStyle.Bold)
             Next
         Catch ex As Exception
-            Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -79,7 +79,7 @@ Partial Public Class FRMRMRICM
                 If grcColonna.Visible <> bUsata Then grcColonna.Visible = bUsata
             Next
         Catch ex As Exception
-            Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -93,7 +93,7 @@ Partial Public Class FRMRMRICM
             If Not oCleRicm.CreaRicm(dtrEstremi) Then Return False
             Return ApriRicm()
         Catch ex As Exception
-            Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Function
 
@@ -110,7 +110,7 @@ Partial Public Class FRMRMRICM
             PannelloVisibile("ricm")
             Return ApriEColoraRicm()
         Catch ex As Exception
-            Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Function
 
@@ -135,7 +135,7 @@ Partial Public Class FRMRMRICM
 
             Return True
         Catch ex As Exception
-            Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Function
 
@@ -148,7 +148,7 @@ Partial Public Class FRMRMRICM
 
             Return True
         Catch ex As Exception
-            Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Function
 
@@ -213,7 +213,7 @@ Partial Public Class FRMRMRICM
             TestUdCGen()
 
         Catch ex As Exception
-            Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -238,7 +238,7 @@ Partial Public Class FRMRMRICM
             edBarcode.Focus()
 
         Catch ex As Exception
-            Dim strErr As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 

@@ -47,7 +47,7 @@ Partial Public Class FRMRMRICM
                 grRicm.Height = lMinHeightGrv
             End If
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -66,7 +66,7 @@ Partial Public Class FRMRMRICM
                 grRicm.Height = lMinHeightGrv
             End If
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -102,7 +102,7 @@ Partial Public Class FRMRMRICM
             TestUdCGen("udc")
 
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -114,7 +114,7 @@ Partial Public Class FRMRMRICM
             pnQta.Visible = False
             pnQta.Enabled = False
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -147,7 +147,7 @@ Partial Public Class FRMRMRICM
             pnUdCGen.Visible = False
             pnUdCGen.Enabled = False
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -159,7 +159,7 @@ Partial Public Class FRMRMRICM
             pnUdCGen.Visible = False
             pnUdCGen.Enabled = False
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -171,7 +171,7 @@ Partial Public Class FRMRMRICM
             ' Refusing the update keeps the row focused until Salva succeeds.
             If Not Salva() Then e.Allow = False
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -248,7 +248,7 @@ Partial Public Class FRMRMRICM
                 End If
             End If
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -270,7 +270,7 @@ Partial Public Class FRMRMRICM
                 End If
             End If
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -303,7 +303,7 @@ Partial Public Class FRMRMRICM
             ' Starts on "T", which the height logic treats as the full-height layout.
             cbFiltro.SelectedValue = "T"
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -414,7 +414,7 @@ Partial Public Class FRMRMRICM
 
             End Select
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Sub
 
@@ -442,7 +442,7 @@ Partial Public Class FRMRMRICM
             Return True
 
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Function
 
@@ -468,7 +468,7 @@ Partial Public Class FRMRMRICM
             Return True
 
         Catch ex As Exception
-            Dim strRis As String = GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
+            GestError(ex, Me, , oApp.InfoError, oApp.ErrorLogFile)
         End Try
     End Function
 
