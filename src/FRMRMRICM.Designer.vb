@@ -277,7 +277,7 @@ Partial Class FRMRMRICM
         Me.pnInizio.NTSActiveTrasparency = True
         Me.pnInizio.Size = New System.Drawing.Size(240, 270)
         Me.pnInizio.TabIndex = 0
-        Me.pnInizio.Text = "SolnonexPanel1"
+        Me.pnInizio.Text = "NTSPanel1"
         '
         'cmdUDC
         '
@@ -363,7 +363,7 @@ Partial Class FRMRMRICM
         Me.pnForn.NTSActiveTrasparency = True
         Me.pnForn.Size = New System.Drawing.Size(240, 270)
         Me.pnForn.TabIndex = 1
-        Me.pnForn.Text = "SolnonexPanel1"
+        Me.pnForn.Text = "NTSPanel1"
         '
         'cbForn
         '

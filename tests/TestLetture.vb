@@ -1,4 +1,4 @@
-''' <summary>Scanning in the receiving panel and its prompts (issue 6): the helpers of its fixtures.</summary>
+''' <summary>Scanning in the receiving panel and its prompts: the helpers of its fixtures.</summary>
 Public MustInherit Class Letture
   Inherits Banco
 

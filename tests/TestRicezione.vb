@@ -1,4 +1,4 @@
-''' <summary>The receipt's life (issue 5): new, open, from a load unit, options, row filter.</summary>
+''' <summary>The receipt's life: new, open, from a load unit, options, row filter.</summary>
 <TestFixture>
 Public Class TestRicezione
   Inherits Banco

@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>Tools, information and printing on the receiving panel (issue 7): helpers of the two fixtures.</summary>
+''' <summary>Tools, information and printing on the receiving panel: helpers of the two fixtures.</summary>
 Public MustInherit Class BancoStrumenti
   Inherits Banco
 
